@@ -1,0 +1,22 @@
+Public Class GetMACUI
+
+    Public IP As String
+    Public lvi As ListViewItem
+    Public tc As ThreadCounter
+
+    Public Sub main()
+        Try
+
+            Dim x As New GetMac
+            Dim st12 As String = x.GetMACStringHex(x.GetMacAddress(IP))
+            Dim lvs As New ListViewItem.ListViewSubItem
+            lvs.Text = st12
+            lvi.SubItems.Add(lvs)
+            ' Raises the shared count the scan waits on.
+            tc.Tc += 1
+        Catch ex As Exception
+
+        End Try
+    End Sub
+
+End Class
