@@ -117,7 +117,7 @@ Public Class mainInterface
             ' contents.
             For i = 0 To Me.listv.Columns.Count - 1 'Spaltenweite automatisch anpassen
                 Dim result As IntPtr = _
-                insightXPE.API.SendMessage(Me.listv.Handle, lvm.LVM_SETCOLUMNWIDTH, i, lvm.Auto)
+                insightXPE.API.SendMessage(Me.listv.Handle, lvm.LVM_SETCOLUMNWIDTH, i, lvm.LVSCW_AUTOSIZE_USEHEADER)
             Next
         Catch ex As Exception
 
