@@ -6,7 +6,7 @@ cd "$(dirname "$0")"
 source ./env.sh
 out=$(mktemp)
 set +e
-xvfb-run -a -s "-screen 0 1280x1024x24" mono "$HOME/.nuget/packages/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe" \
+xvfb-run -a -s "-screen 0 1280x1024x24" mono --debug "$HOME/.nuget/packages/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe" \
   Tests/bin/Debug/net48/Tests.exe -parallel none -noshadow "$@" 2>&1 | tee "$out"
 rc=${PIPESTATUS[0]}
 set -e

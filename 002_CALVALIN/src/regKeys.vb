@@ -1,4 +1,3 @@
-Imports System.Configuration
 Imports Microsoft.Win32
 
 ''' <summary>
@@ -11,9 +10,14 @@ Public Module regKeys
     ''' A missing key means the trial ("-"), never an empty key.
     ''' </summary>
     Public Function readLic() As String
-        Dim strKey As String = ConfigurationManager.AppSettings("LicKey")
-        If strKey Is Nothing Then Return "-"
-        Return strKey
+        Dim strFile As String = AppDomain.CurrentDomain.SetupInformation.ConfigurationFile
+        If Not IO.File.Exists(strFile) Then Return "-"
+        Using settings As New AppSettings(strFile, False)
+            For Each setting As AppSetting In settings
+                If setting.Key = "LicKey" Then Return setting.Value
+            Next
+        End Using
+        Return "-"
     End Function
 
     Public Function readRegOwner() As String
