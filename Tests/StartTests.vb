@@ -57,7 +57,7 @@ Public Class StartTests
     <Fact>
     Public Sub KeyFailingIsValidEndsWithLizenzverletzung()
         Dim exitCode As Integer
-        Dim output = Program.RunChild("start", "12", exitCode)
+        Dim output = Program.RunChild("12", exitCode)
         Assert.Contains("WINDOW:MessageBoxForm:Lizenzverletzung|", output)
         Assert.DoesNotContain("frmMAIN", output)
         Assert.DoesNotContain("RETURNED", output)

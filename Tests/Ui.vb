@@ -47,9 +47,4 @@ Public Module Ui
         End While
         Return done()
     End Function
-
-    ''' <summary>Clicks a menu entry of a window as a person would.</summary>
-    Public Sub Click(ByVal item As MenuItem)
-        item.PerformClick()
-    End Sub
 End Module
