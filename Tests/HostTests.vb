@@ -1,7 +1,7 @@
 Imports System.Drawing
 
 ''' <summary>
-''' Jobs 4 and 5 through the stand-ins of stubs/. The scans' lists stay hidden: their scans
+''' Jobs 4, 5 and 9 through the stand-ins of stubs/. The scans' lists stay hidden: their scans
 ''' fill the list from many threads, and Mono's drawing of a list is not safe for that.
 ''' </summary>
 <Collection("ui")>
@@ -80,5 +80,15 @@ Public Class HostTests
         fm.Close()
     End Sub
 
-
+    <Fact>
+    Public Sub RoleScanFromTheMainWindow()
+        Dim fm As New frmMAIN
+        fm.Show()
+        fm.listv.Visible = False
+        fm.txtSubnet.Text = "127.0.0.0"
+        fm.btnRoleScan.PerformClick()
+        Assert.True(Ui.WaitFor(Function() fm.listv.Items.Count = 255 AndAlso fm.listv.Items(0).SubItems.Count = 4 AndAlso Dead(fm.listv.Items(254)), 120))
+        Assert.Equal({"127.0.0.1", "00:00:00:00:00:00", "localhost", "Standalone Workstation"}, fm.listv.Items(0).SubItems.Cast(Of ListViewItem.ListViewSubItem).Select(Function(s) s.Text).ToArray())
+        fm.Close()
+    End Sub
 End Class
