@@ -66,7 +66,7 @@ Public Class PRNTextBox
                 ' a word with an ellipsis.
                 SF = New StringFormat(StringFormatFlags.NoWrap)
                 SF.Trimming = StringTrimming.EllipsisWord
-                For LineNo = LinesPrinted To Math.Min(LinesPrinted + LinesPerPage, Lines.Length - 1)
+                For LineNo = LinesPrinted To Math.Min(LinesPrinted + LinesPerPage - 1, Lines.Length - 1)
                     e.Graphics.DrawString(Lines(LineNo), F, Brushes.Black, New RectangleF(X, Y + F.Height * (LineNo - LinesPrinted), pw, F.Height), SF)
                 Next
                 LinesPrinted = LinesPrinted + LinesPerPage
