@@ -59,10 +59,9 @@ int SendARP(int32_t dest, int32_t src, int64_t *mac_out, int32_t *len)
         char line[256], ip[64], hw[64];
         unsigned flags;
         struct in_addr a;
-        a.s_addr = (uint32_t)dest;
         while (f && !found && fgets(line, sizeof line, f))
             if (sscanf(line, "%63s %*s %x %63s", ip, &flags, hw) == 3 && flags != 0 &&
-                strcmp(ip, inet_ntoa(a)) == 0)
+                inet_aton(ip, &a) && a.s_addr == (uint32_t)dest)
                 found = sscanf(hw, "%hhx:%hhx:%hhx:%hhx:%hhx:%hhx", &mac[0], &mac[1], &mac[2], &mac[3], &mac[4], &mac[5]) == 6;
         if (f) fclose(f);
     }
@@ -89,8 +88,8 @@ static int resolves(const char *name)
     while (f && !found && fgets(line, sizeof line, f)) {
         char *hash = strchr(line, '#');
         if (hash) *hash = 0;
-        char *tok = strtok(line, " \t\r\n");
-        while (tok && !found && (tok = strtok(NULL, " \t\r\n")))
+        char *rest, *tok = strtok_r(line, " \t\r\n", &rest);
+        while (tok && !found && (tok = strtok_r(NULL, " \t\r\n", &rest)))
             found = strcasecmp(tok, name) == 0;
     }
     if (f) fclose(f);
