@@ -1,7 +1,7 @@
 Imports System.Drawing
 
 ''' <summary>
-''' Jobs 4, 5 and 9 through the stand-ins of stubs/. The scans' lists stay hidden: their scans
+''' Jobs 4 to 9 through the stand-ins of stubs/. The scans' lists stay hidden: their scans
 ''' fill the list from many threads, and Mono's drawing of a list is not safe for that.
 ''' </summary>
 <Collection("ui")>
@@ -77,6 +77,79 @@ Public Class HostTests
         Assert.StartsWith("Empfaenger nicht gefunden !", fm.ListView1.Items(0).Text)
         Assert.StartsWith("Nachricht wurde zugestellt!", fm.ListView1.Items(1).Text)
         Assert.EndsWith("Hallo", File.ReadAllText(Path.Combine(Messenger, "localhost")).Trim())
+        fm.Close()
+    End Sub
+
+    <Fact>
+    Public Sub MessagesToManyRecipientsFromTheScannedHosts()
+        Dim files = Path.Combine(Application.StartupPath, "Files")
+        Directory.CreateDirectory(files)
+        File.WriteAllLines(Path.Combine(files, "ScannedHosts.txt"), {"localhost", "127.0.0.1", "nobody-here.invalid"})
+        Dim csv = Path.Combine("Logfiles", "_" & Format(Now, "dd-MMM-yyyy") & ".csv")
+        Dim fm As New fmNetSendMulti
+        fm.Show()
+        fm.TextBox1.Text = "Rundruf"
+        fm.Button3.PerformClick()
+        Assert.True(Ui.WaitFor(Function() fm.txtStatus.Text = "Delivery complete."))
+        Assert.Equal(2, fm.ListBox1.Items.Count)
+        Assert.StartsWith("delivey failed to  nobody-here.invalid   cause: Send To not found", fm.ListBox2.Items(0))
+        Assert.Equal("Delivery failed: 1 out of: 3", fm.txtEmpf.Text)
+        Assert.Contains("delivered to  127.0.0.1    at  ", File.ReadAllText(csv))
+        Assert.Contains("Rundruf", File.ReadAllText(Path.Combine(Messenger, "127.0.0.1")))
+        Directory.Delete(files, True)
+        File.Delete(csv)
+        fm.Close()
+    End Sub
+
+    <Fact>
+    Public Sub RunAsUnknownUserShowsTheErrorKnownUserRunsAndEnds()
+        Dim fm As New fmRunAs
+        fm.Show()
+        fm.txtUserName.Text = "nobody-such-user"
+        Ui.Boxes.Clear()
+        Ui.Run(AddressOf fm.cmdOK.PerformClick)
+        fm.Close()
+        Assert.Equal("Error|Logon failure", Assert.Single(Ui.Boxes))
+
+        Dim ran = Path.GetTempFileName()
+        File.Delete(ran)
+        Dim exitCode As Integer
+        Dim output = Program.RunChild("-", exitCode, "touch " & ran)
+        Assert.True(File.Exists(ran))
+        Assert.DoesNotContain("RETURNED", output)
+        File.Delete(ran)
+    End Sub
+
+    ''' <summary>
+    ''' The window is hidden while the scan runs: its progress bar and status bar are drawn from
+    ''' the scan's thread, which Mono's drawing does not survive; a hidden window's buttons do not
+    ''' click, so it is shown for each click.
+    ''' </summary>
+    <Fact>
+    Public Sub EnhancedScanFromTheMainWindowAndItsStop()
+        Dim fm As New frmMAIN
+        Dim click = Sub(b As Button)
+                        fm.Show()
+                        b.PerformClick()
+                        fm.Hide()
+                    End Sub
+        Dim finished = Function() fm.sbar.Panels(0).Text = "-" AndAlso fm.listv.Items.Count = 255 AndAlso fm.listv.Items(254).ForeColor = Color.LightSteelBlue
+        fm.Show()
+        fm.txtSubnet.Text = "127.0.0.0"
+        click(fm.btnXScan)
+        Assert.True(Ui.WaitFor(finished, 120))
+        Dim live = fm.listv.Items(0).SubItems.Cast(Of ListViewItem.ListViewSubItem).Select(Function(s) s.Text).ToArray()
+        Assert.Equal({"127.0.0.1", "00:00:00:00:00:00", "localhost"}, live.Take(3))
+        Assert.Equal(9, live.Count(Function(t) t <> ""))
+        Assert.Equal(Environment.UserName, live(7))
+        Assert.Equal(2, fm.listv.Items(254).SubItems.Count)
+
+        ' Stopped once the addresses are listed: the phase under way ends, the later ones are skipped.
+        click(fm.btnXScan)
+        Assert.True(Ui.WaitFor(Function() fm.listv.Items.Count = 255 AndAlso fm.listv.Items(254).ForeColor <> Color.LightSteelBlue))
+        click(fm.btnStop)
+        Assert.True(Ui.WaitFor(finished, 120))
+        Assert.InRange(fm.listv.Items(0).SubItems.Count, 2, 3)
         fm.Close()
     End Sub
 

@@ -5,6 +5,7 @@
 ''' </summary>
 Public Module Program
     Public Sub Main(ByVal args As String())
+        If args.Length > 1 AndAlso args(1) <> "" Then RunAs(args(1))
         Dim setup As New AppDomainSetup With {.ApplicationBase = AppDomain.CurrentDomain.BaseDirectory, .ConfigurationFile = args(0)}
         AppDomain.CreateDomain("start", Nothing, setup).DoCallBack(AddressOf RunStart)
         Console.WriteLine("RETURNED")
@@ -19,11 +20,23 @@ Public Module Program
                                        End Function)
     End Sub
 
+    ''' <summary>Run as, for this user, with the command line given; success ends the program.</summary>
+    Private Sub RunAs(ByVal commandLine As String)
+        Dim fm As New fmRunAs
+        fm.Show()
+        fm.txtUserName.Text = Environment.UserName
+        fm.txtCommand.Text = commandLine
+        Ui.Run(AddressOf fm.cmdOK.PerformClick, Function(f)
+                                                    Console.WriteLine("WINDOW:" & f.GetType().Name & ":" & Ui.BoxText(f))
+                                                    Return False
+                                                End Function)
+    End Sub
+
     ''' <summary>Starts the program in a child process with the given LicKey; gives what it printed.</summary>
-    Public Function RunChild(ByVal licKey As String, Optional ByRef exitCode As Integer = 0) As String
+    Public Function RunChild(ByVal licKey As String, Optional ByRef exitCode As Integer = 0, Optional ByVal runAsCommand As String = "") As String
         Dim cfg = Path.Combine(Path.GetTempPath(), "calvalin-" & Guid.NewGuid().ToString("N") & ".config")
         File.WriteAllText(cfg, "<?xml version=""1.0""?><configuration><appSettings><add key=""LicKey"" value=""" & licKey & """/></appSettings></configuration>")
-        Dim psi As New Diagnostics.ProcessStartInfo("mono", """" & Reflection.Assembly.GetExecutingAssembly().Location & """ """ & cfg & """")
+        Dim psi As New Diagnostics.ProcessStartInfo("mono", """" & Reflection.Assembly.GetExecutingAssembly().Location & """ """ & cfg & """ """ & runAsCommand & """")
         psi.UseShellExecute = False
         psi.RedirectStandardOutput = True
         Using p = Diagnostics.Process.Start(psi)

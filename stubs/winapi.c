@@ -3,8 +3,8 @@
  * SendARP: the hardware address of an IPv4 address from this machine's own tables (its
  * interfaces, then the kernel's neighbour table); it sends nothing.
  * inet_addr: libc's.
- * The strings of the Declares come as Mono marshals VB's ByVal String (VBByRefStr): 8-bit, even
- * where the Declare says Unicode; a Nothing there fails in Mono's marshaler before this is reached.
+ * Strings declared LPWStr come as UTF-16 (a Nothing as NULL); the other strings of the Declares
+ * come as Mono marshals VB's ByVal String (VBByRefStr): 8-bit, even where the Declare says Unicode.
  * NetMessageBufferSend: the Messenger stand-in; appends the message to a file named after the
  * recipient in $CALVALIN_MESSENGER_DIR (default: the temp folder's calvalin-messenger).
  * CreateProcessWithLogonW / CloseHandle: the sign-in stand-in; no password store, the user must
@@ -114,21 +114,40 @@ static int deliver(const char *to, const char *from, const char *text)
     return 0;
 }
 
+/* UTF-16 text of n units (n < 0: up to its 0) as a new UTF-8 string; NULL gives "". */
+static char *utf8(const uint16_t *w, int n)
+{
+    if (n < 0)
+        for (n = 0; w && w[n]; n++) {}
+    char *out = malloc((size_t)n * 3 + 1), *o = out;
+    for (int i = 0; w && i < n; i++) {
+        uint32_t c = w[i];
+        if (c >= 0xD800 && c < 0xDC00 && i + 1 < n && w[i + 1] >= 0xDC00 && w[i + 1] < 0xE000)
+            c = 0x10000 + ((c - 0xD800) << 10) + (w[++i] - 0xDC00);
+        if (c < 0x80) *o++ = (char)c;
+        else if (c < 0x800) { *o++ = (char)(0xC0 | c >> 6); *o++ = (char)(0x80 | (c & 0x3F)); }
+        else if (c < 0x10000) { *o++ = (char)(0xE0 | c >> 12); *o++ = (char)(0x80 | (c >> 6 & 0x3F)); *o++ = (char)(0x80 | (c & 0x3F)); }
+        else { *o++ = (char)(0xF0 | c >> 18); *o++ = (char)(0x80 | (c >> 12 & 0x3F)); *o++ = (char)(0x80 | (c >> 6 & 0x3F)); *o++ = (char)(0x80 | (c & 0x3F)); }
+    }
+    *o = 0;
+    return out;
+}
+
 /* buflen counts the bytes of the UTF-16 text, two a character. */
-int NetMessageBufferSend(const char *server, const char *msgname, const char *fromname,
-                         const char *buf, int32_t buflen)
+int NetMessageBufferSend(const uint16_t *server, const uint16_t *msgname, const uint16_t *fromname,
+                         const uint16_t *buf, int32_t buflen)
 {
     (void)server;
-    char *text = strndup(buf, buflen / 2);
-    int rc = deliver(msgname, fromname, text);
-    free(text);
+    char *to = utf8(msgname, -1), *from = utf8(fromname, -1), *text = utf8(buf, buflen / 2);
+    int rc = deliver(to, from, text);
+    free(to); free(from); free(text);
     return rc;
 }
 
 typedef struct { void *hProcess, *hThread; int32_t dwProcessId, dwThreadId; } PROCESS_INFORMATION;
 
 int CreateProcessWithLogonW(const char *user, const char *domain, const char *password,
-                            int32_t flags, const char *app, const char *cmd, int32_t creation,
+                            int32_t flags, const uint16_t *app, const char *cmd, int32_t creation,
                             int32_t env, const char *cwd, void *startup, PROCESS_INFORMATION *pi)
 {
     (void)domain; (void)password; (void)flags; (void)app; (void)creation; (void)env; (void)startup;

@@ -1,5 +1,6 @@
 Option Strict On
 Option Explicit On 
+Imports System.Runtime.InteropServices
 
 ''' <summary>
 ''' Wraps the network messaging API and turns its return codes into status text for the user.
@@ -24,7 +25,7 @@ Public Class NetSend
     ''' Declared Unicode so strings cross as UTF-16, which makes buflen a byte count rather than a
     ''' character count; a five-character message passes 10.
     ''' </summary>
-    Public Declare Unicode Function NetMessageBufferSend Lib "NETAPI32.dll" (ByVal servername As String, ByVal msgname As String, ByVal fromname As String, ByVal buf As String, ByVal buflen As Integer) As Integer
+    Public Declare Unicode Function NetMessageBufferSend Lib "NETAPI32.dll" (<MarshalAs(UnmanagedType.LPWStr)> ByVal servername As String, <MarshalAs(UnmanagedType.LPWStr)> ByVal msgname As String, <MarshalAs(UnmanagedType.LPWStr)> ByVal fromname As String, <MarshalAs(UnmanagedType.LPWStr)> ByVal buf As String, ByVal buflen As Integer) As Integer
 
     Public Shared Function Send(ByVal destination As String, ByVal From As String, ByVal message As String) As String
 

@@ -54,7 +54,7 @@ Public Class RunAs
 
     Private Declare Unicode Function CloseHandle Lib "kernel32" (ByVal hObject As System.IntPtr) As Integer
 
-    Private Declare Unicode Function CreateProcessWithLogonW Lib "advapi32" (ByVal lpUsername As String, ByVal lpDomain As String, ByVal lpPassword As String, ByVal dwLogonFlags As Integer, ByVal lpApplicationName As String, ByVal lpCommandLine As String, ByVal dwCreationFlags As Integer, ByVal lpEnvironment As Integer, ByVal lpCurrentDirectory As String, ByRef lpStartupInfo As STARTUPINFO, ByRef lpProcessInformation As PROCESS_INFORMATION) As Integer
+    Private Declare Unicode Function CreateProcessWithLogonW Lib "advapi32" (ByVal lpUsername As String, ByVal lpDomain As String, ByVal lpPassword As String, ByVal dwLogonFlags As Integer, <MarshalAs(UnmanagedType.LPWStr)> ByVal lpApplicationName As String, ByVal lpCommandLine As String, ByVal dwCreationFlags As Integer, ByVal lpEnvironment As Integer, ByVal lpCurrentDirectory As String, ByRef lpStartupInfo As STARTUPINFO, ByRef lpProcessInformation As PROCESS_INFORMATION) As Integer
 
     Public Sub New()
 
