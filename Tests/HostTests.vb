@@ -12,12 +12,19 @@ Public Class HostTests
         Environment.SetEnvironmentVariable("CALVALIN_MESSENGER_DIR", Messenger)
     End Sub
 
-    ''' <summary>
-    ''' Red with the second image; the struck-out font is set from the scan's thread, which Mono's
-    ''' controls do not always take.
-    ''' </summary>
+    ''' <summary>Red, struck out, with the second image.</summary>
     Private Shared Function Dead(ByVal row As ListViewItem) As Boolean
-        Return row.ForeColor = Color.Red AndAlso row.ImageIndex = 1
+        Return row.ForeColor = Color.Red AndAlso row.ImageIndex = 1 AndAlso row.Font.Strikeout
+    End Function
+
+    ''' <summary>
+    ''' Waits for a scan's last row to be styled, then lets its styling thread end its EndUpdate,
+    ''' which Mono's list does not survive being changed or closed during.
+    ''' </summary>
+    Private Shared Function ScanDone(ByVal lastStyled As Func(Of Boolean)) As Boolean
+        Dim done = Ui.WaitFor(lastStyled, 120)
+        Threading.Thread.Sleep(1000)
+        Return done
     End Function
 
     <Fact>
@@ -133,11 +140,11 @@ Public Class HostTests
                         b.PerformClick()
                         fm.Hide()
                     End Sub
-        Dim finished = Function() fm.sbar.Panels(0).Text = "-" AndAlso fm.listv.Items.Count = 255 AndAlso fm.listv.Items(254).ForeColor = Color.LightSteelBlue
+        Dim finished = Function() fm.sbar.Panels(0).Text = "-" AndAlso fm.listv.Items.Count = 255 AndAlso fm.listv.Items(254).ForeColor = Color.LightSteelBlue AndAlso fm.listv.Items(254).Font.Strikeout
         fm.Show()
         fm.txtSubnet.Text = "127.0.0.0"
         click(fm.btnXScan)
-        Assert.True(Ui.WaitFor(finished, 120))
+        Assert.True(ScanDone(finished))
         Dim live = fm.listv.Items(0).SubItems.Cast(Of ListViewItem.ListViewSubItem).Select(Function(s) s.Text).ToArray()
         Assert.Equal({"127.0.0.1", "00:00:00:00:00:00", "localhost"}, live.Take(3))
         Assert.Equal(9, live.Count(Function(t) t <> ""))
@@ -148,7 +155,7 @@ Public Class HostTests
         click(fm.btnXScan)
         Assert.True(Ui.WaitFor(Function() fm.listv.Items.Count = 255 AndAlso fm.listv.Items(254).ForeColor <> Color.LightSteelBlue))
         click(fm.btnStop)
-        Assert.True(Ui.WaitFor(finished, 120))
+        Assert.True(ScanDone(finished))
         Assert.InRange(fm.listv.Items(0).SubItems.Count, 2, 3)
         fm.Close()
     End Sub
@@ -160,7 +167,7 @@ Public Class HostTests
         fm.listv.Visible = False
         fm.txtSubnet.Text = "127.0.0.0"
         fm.btnRoleScan.PerformClick()
-        Assert.True(Ui.WaitFor(Function() fm.listv.Items.Count = 255 AndAlso fm.listv.Items(0).SubItems.Count = 4 AndAlso Dead(fm.listv.Items(254)), 120))
+        Assert.True(ScanDone(Function() fm.listv.Items.Count = 255 AndAlso fm.listv.Items(0).SubItems.Count = 4 AndAlso Dead(fm.listv.Items(254))))
         Assert.Equal({"127.0.0.1", "00:00:00:00:00:00", "localhost", "Standalone Workstation"}, fm.listv.Items(0).SubItems.Cast(Of ListViewItem.ListViewSubItem).Select(Function(s) s.Text).ToArray())
         fm.Close()
     End Sub
