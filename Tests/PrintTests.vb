@@ -4,23 +4,40 @@ Imports System.Drawing.Printing
 <Collection("ui")>
 Public Class PrintTests
     ''' <summary>
-    ''' Confirms page setup with OK and counts the pages a preview holds, drawn through the
-    ''' document's own PrintPage; then closes the preview.
+    ''' Confirms page setup with OK and keeps the pages a preview holds, drawn through the
+    ''' document's own PrintPage, as often as runs says (a second run is a print from the preview);
+    ''' then closes the preview.
     ''' </summary>
-    Private Shared Function Answer(ByVal pages As List(Of Integer)) As Func(Of Form, Boolean)
+    Private Shared Function Answer(ByVal renders As List(Of PreviewPageInfo()), Optional ByVal runs As Integer = 1) As Func(Of Form, Boolean)
         Return Function(f)
                    If TypeOf f Is PrintPreviewDialog Then
-                       Dim controller As New PreviewPrintController
-                       Dim doc = CType(f, PrintPreviewDialog).Document
-                       doc.PrintController = controller
-                       doc.Print()
-                       pages.Add(controller.GetPreviewPageInfo().Length)
+                       For n = 1 To runs
+                           Dim controller As New PreviewPrintController
+                           Dim doc = CType(f, PrintPreviewDialog).Document
+                           doc.PrintController = controller
+                           doc.Print()
+                           renders.Add(controller.GetPreviewPageInfo())
+                       Next
                        f.Close()
                        Return True
                    End If
                    If f.GetType().Name <> "MessageBoxForm" Then f.DialogResult = DialogResult.OK
                    Return True
                End Function
+    End Function
+
+    ''' <summary>
+    ''' The band under the top margin, where date, page number and title stand, a row of text a
+    ''' row of pixels: B blue, G gray, o other ink.
+    ''' </summary>
+    Private Shared Function Header(ByVal page As PreviewPageInfo) As String()
+        Dim b = CType(page.Image, Drawing.Bitmap)
+        Return Enumerable.Range(100, 40).Select(Function(y) String.Concat(Enumerable.Range(0, b.Width).Select(Function(x)
+                                                                                                                 Dim c = b.GetPixel(x, y)
+                                                                                                                 If CInt(c.B) - c.R > 80 Then Return "B"c
+                                                                                                                 If c.R = c.G AndAlso c.G = c.B AndAlso c.R < 230 Then Return "G"c
+                                                                                                                 Return If(c.R < 250, "o"c, " "c)
+                                                                                                             End Function))).ToArray()
     End Function
 
     Private Shared Function CompletedJobs() As Integer
@@ -36,17 +53,26 @@ Public Class PrintTests
     Public Sub ExamplePrintsListAndTextOverSeveralPages()
         Dim fm As New DemoControlsExample.fmExample
         fm.Show()
-        Dim pages As New List(Of Integer)
-        Ui.Run(AddressOf fm.btnListPrint.PerformClick, Answer(pages))
+        Dim renders As New List(Of PreviewPageInfo())
+        Ui.Run(AddressOf fm.btnListPrint.PerformClick, Answer(renders, 2))
         fm.txtNotes.WordWrap = True
-        Ui.Run(AddressOf fm.btnTextPreview.PerformClick, Answer(pages))
+        Ui.Run(AddressOf fm.btnTextPreview.PerformClick, Answer(renders))
         fm.txtNotes.WordWrap = False
-        Ui.Run(AddressOf fm.btnTextPreview.PerformClick, Answer(pages))
-        Assert.Equal(3, pages.Count)
-        Assert.All(pages, Sub(n) Assert.True(n >= 2))
+        Ui.Run(AddressOf fm.btnTextPreview.PerformClick, Answer(renders))
+        Assert.Equal(4, renders.Count)
+        Assert.All(renders, Sub(pages) Assert.True(pages.Length >= 2))
+
+        ' The list's pages: the date on the left, the page number on the right, the title in blue;
+        ' only the page number differs from page to page, and a print from the preview starts at 1.
+        Dim first = Header(renders(0)(0))
+        Assert.Contains(first, Function(row) row.IndexOf("G"c) >= 0 AndAlso row.IndexOf("G"c) < first(0).Length \ 4)
+        Assert.Contains(first, Function(row) row.LastIndexOf("G"c) > first(0).Length * 3 \ 4)
+        Assert.Contains(first, Function(row) row.Contains("B"))
+        Assert.NotEqual(first, Header(renders(0)(1)))
+        Assert.Equal(first, Header(renders(1)(0)))
 
         Dim before = CompletedJobs()
-        Ui.Run(AddressOf fm.btnTextPrint.PerformClick, Answer(pages))
+        Ui.Run(AddressOf fm.btnTextPrint.PerformClick, Answer(renders))
         Assert.True(Ui.WaitFor(Function() CompletedJobs() > before, 60))
         fm.Close()
     End Sub
@@ -58,12 +84,12 @@ Public Class PrintTests
         nbt.Show()
         report.Show()
         report.TextBox1.Text = String.Join(vbCrLf, Enumerable.Range(1, 200).Select(Function(i) "IP-Adresse:127.0.0." & i))
-        Dim pages As New List(Of Integer)
-        Ui.Run(AddressOf nbt.mnPreview.PerformClick, Answer(pages))
-        Ui.Run(AddressOf report.mnPreview.PerformClick, Answer(pages))
-        Assert.Equal(2, pages.Count)
-        Assert.True(pages(0) >= 1)
-        Assert.True(pages(1) >= 2)
+        Dim renders As New List(Of PreviewPageInfo())
+        Ui.Run(AddressOf nbt.mnPreview.PerformClick, Answer(renders))
+        Ui.Run(AddressOf report.mnPreview.PerformClick, Answer(renders))
+        Assert.Equal(2, renders.Count)
+        Assert.True(renders(0).Length >= 1)
+        Assert.True(renders(1).Length >= 2)
         nbt.Close()
         report.Close()
     End Sub

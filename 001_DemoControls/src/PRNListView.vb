@@ -168,7 +168,8 @@ Public Class PRNListView
 #Region "Print Document Events Procedures"
 
     Private Sub PD_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles PD.PrintPage
-        ' Counts pages for the header; Print resets it to 0 before the preview.
+        ' Counts pages for the header; reset after the last page, so printing from the preview
+        ' numbers its pages from 1 again.
         PageNo += 1
         ' X and Y are moved while drawing, so every page restarts at the top-left margin.
         PageWidth = PWidth - (PD.DefaultPageSettings.Margins.Left + PD.DefaultPageSettings.Margins.Right)
@@ -300,8 +301,9 @@ Public Class PRNListView
 
         e.Graphics.DrawLine(New Pen(_borderColor), PD.DefaultPageSettings.Margins.Left, Y, PD.DefaultPageSettings.Margins.Left + PageWidth - _ColumnPadding, Y)
         e.HasMorePages = False
-        ' Resets the item counter so the next print or preview starts at the first item.
+        ' Resets the item and page counters so the next print or preview starts at the first item.
         StartItem = 0
+        PageNo = 0
     End Sub
 
 #End Region
