@@ -17,6 +17,10 @@ Public Class HostTests
         Return row.ForeColor = Color.Red AndAlso row.ImageIndex = 1 AndAlso row.Font.Strikeout
     End Function
 
+    Private Shared Function Texts(ByVal row As ListViewItem) As String()
+        Return row.SubItems.Cast(Of ListViewItem.ListViewSubItem).Select(Function(s) s.Text).ToArray()
+    End Function
+
     ''' <summary>
     ''' Waits for a scan's last row to be styled, then lets its styling thread end its EndUpdate,
     ''' which Mono's list does not survive being changed or closed during.
@@ -36,7 +40,7 @@ Public Class HostTests
         fm.btnStartSearch.PerformClick()
         Assert.True(Ui.WaitFor(Function() fm.listv.Items.Count = 255 AndAlso Dead(fm.listv.Items(254)), 120))
         Dim live = fm.listv.Items(0)
-        Assert.Equal({"127.0.0.1", "00:00:00:00:00:00", "localhost"}, live.SubItems.Cast(Of ListViewItem.ListViewSubItem).Select(Function(s) s.Text).ToArray())
+        Assert.Equal({"127.0.0.1", "00:00:00:00:00:00", "localhost"}, Texts(live))
         Assert.False(Dead(live))
         Assert.True(fm.listv.Items.Cast(Of ListViewItem).Skip(1).All(AddressOf Dead))
         Assert.Contains("IP-Adresse:127.0.0.1", fm.RichTextBox1.Text)
@@ -145,7 +149,7 @@ Public Class HostTests
         fm.txtSubnet.Text = "127.0.0.0"
         click(fm.btnXScan)
         Assert.True(ScanDone(finished))
-        Dim live = fm.listv.Items(0).SubItems.Cast(Of ListViewItem.ListViewSubItem).Select(Function(s) s.Text).ToArray()
+        Dim live = Texts(fm.listv.Items(0))
         Assert.Equal({"127.0.0.1", "00:00:00:00:00:00", "localhost"}, live.Take(3))
         Assert.Equal(9, live.Count(Function(t) t <> ""))
         Assert.Equal(Environment.UserName, live(7))
@@ -168,7 +172,7 @@ Public Class HostTests
         fm.txtSubnet.Text = "127.0.0.0"
         fm.btnRoleScan.PerformClick()
         Assert.True(ScanDone(Function() fm.listv.Items.Count = 255 AndAlso fm.listv.Items(0).SubItems.Count = 4 AndAlso Dead(fm.listv.Items(254))))
-        Assert.Equal({"127.0.0.1", "00:00:00:00:00:00", "localhost", "Standalone Workstation"}, fm.listv.Items(0).SubItems.Cast(Of ListViewItem.ListViewSubItem).Select(Function(s) s.Text).ToArray())
+        Assert.Equal({"127.0.0.1", "00:00:00:00:00:00", "localhost", "Standalone Workstation"}, Texts(fm.listv.Items(0)))
         fm.Close()
     End Sub
 End Class

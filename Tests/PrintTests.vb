@@ -28,16 +28,18 @@ Public Class PrintTests
 
     ''' <summary>
     ''' The band under the top margin, where date, page number and title stand, a row of text a
-    ''' row of pixels: B blue, G gray, o other ink.
+    ''' row of pixels, each an Ink.
     ''' </summary>
     Private Shared Function Header(ByVal page As PreviewPageInfo) As String()
         Dim b = CType(page.Image, Drawing.Bitmap)
-        Return Enumerable.Range(100, 40).Select(Function(y) String.Concat(Enumerable.Range(0, b.Width).Select(Function(x)
-                                                                                                                 Dim c = b.GetPixel(x, y)
-                                                                                                                 If CInt(c.B) - c.R > 80 Then Return "B"c
-                                                                                                                 If c.R = c.G AndAlso c.G = c.B AndAlso c.R < 230 Then Return "G"c
-                                                                                                                 Return If(c.R < 250, "o"c, " "c)
-                                                                                                             End Function))).ToArray()
+        Return Enumerable.Range(100, 40).Select(Function(y) String.Concat(Enumerable.Range(0, b.Width).Select(Function(x) Ink(b.GetPixel(x, y))))).ToArray()
+    End Function
+
+    ''' <summary>B blue, G gray, o other ink, blank for paper.</summary>
+    Private Shared Function Ink(ByVal c As Drawing.Color) As Char
+        If CInt(c.B) - c.R > 80 Then Return "B"c
+        If c.R = c.G AndAlso c.G = c.B AndAlso c.R < 230 Then Return "G"c
+        Return If(c.R < 250, "o"c, " "c)
     End Function
 
     Private Shared Function CompletedJobs() As Integer

@@ -11,13 +11,16 @@ Public Module Program
         Console.WriteLine("RETURNED")
     End Sub
 
+    ''' <summary>Prints a window the program opens; the main window is closed, so the start returns.</summary>
+    Private Function Shown(ByVal f As Form) As Boolean
+        Console.WriteLine("WINDOW:" & f.GetType().Name & ":" & Ui.BoxText(f))
+        Console.Out.Flush()
+        If TypeOf f Is frmMAIN Then f.Close()
+        Return False
+    End Function
+
     Private Sub RunStart()
-        Ui.Run(AddressOf frmMAIN.Main, Function(f)
-                                           Console.WriteLine("WINDOW:" & f.GetType().Name & ":" & Ui.BoxText(f))
-                                           Console.Out.Flush()
-                                           If TypeOf f Is frmMAIN Then f.Close()
-                                           Return False
-                                       End Function)
+        Ui.Run(AddressOf frmMAIN.Main, AddressOf Shown)
     End Sub
 
     ''' <summary>Run as, for this user, with the command line given; success ends the program.</summary>
@@ -26,10 +29,7 @@ Public Module Program
         fm.Show()
         fm.txtUserName.Text = Environment.UserName
         fm.txtCommand.Text = commandLine
-        Ui.Run(AddressOf fm.cmdOK.PerformClick, Function(f)
-                                                    Console.WriteLine("WINDOW:" & f.GetType().Name & ":" & Ui.BoxText(f))
-                                                    Return False
-                                                End Function)
+        Ui.Run(AddressOf fm.cmdOK.PerformClick, AddressOf Shown)
     End Sub
 
     ''' <summary>Starts the program in a child process with the given LicKey; gives what it printed.</summary>
