@@ -1,8 +1,7 @@
 Imports System.Drawing
 
 ''' <summary>
-''' Jobs 4 to 9 through the stand-ins of stubs/. The scans' lists stay hidden: their scans
-''' fill the list from many threads, and Mono's drawing of a list is not safe for that.
+''' Jobs 4 to 9 through the stand-ins of stubs/, their windows shown as a user sees them.
 ''' </summary>
 <Collection("ui")>
 Public Class HostTests
@@ -21,21 +20,10 @@ Public Class HostTests
         Return row.SubItems.Cast(Of ListViewItem.ListViewSubItem).Select(Function(s) s.Text).ToArray()
     End Function
 
-    ''' <summary>
-    ''' Waits for a scan's last row to be styled, then lets its styling thread end its EndUpdate,
-    ''' which Mono's list does not survive being changed or closed during.
-    ''' </summary>
-    Private Shared Function ScanDone(ByVal lastStyled As Func(Of Boolean)) As Boolean
-        Dim done = Ui.WaitFor(lastStyled, 120)
-        Threading.Thread.Sleep(1000)
-        Return done
-    End Function
-
     <Fact>
     Public Sub ScanWindowFindsLiveHostsAndFilesThem()
         Dim fm As New fmGetMACAdress
         fm.Show()
-        fm.listv.Visible = False
         fm.txtVLAN.Text = "127.0.0.0"
         fm.btnStartSearch.PerformClick()
         Assert.True(Ui.WaitFor(Function() fm.listv.Items.Count = 255 AndAlso Dead(fm.listv.Items(254)), 120))
@@ -45,9 +33,8 @@ Public Class HostTests
         Assert.True(fm.listv.Items.Cast(Of ListViewItem).Skip(1).All(AddressOf Dead))
         Assert.Contains("IP-Adresse:127.0.0.1", fm.RichTextBox1.Text)
 
-        ' Mono's list hands out its rows while they are removed, so one pass passes over some.
         fm.rbEmptyMAC.Checked = True
-        Assert.True(Ui.WaitFor(Function() fm.listv.Items.Count <= 128))
+        Assert.True(Ui.WaitFor(Function() fm.listv.Items.Count = 1))
         Assert.Same(live, fm.listv.Items(0))
 
         ' Save to File: the file is named in the dialog, which is closed.
@@ -131,24 +118,14 @@ Public Class HostTests
         File.Delete(ran)
     End Sub
 
-    ''' <summary>
-    ''' The window is hidden while the scan runs: its progress bar and status bar are drawn from
-    ''' the scan's thread, which Mono's drawing does not survive; a hidden window's buttons do not
-    ''' click, so it is shown for each click.
-    ''' </summary>
     <Fact>
     Public Sub EnhancedScanFromTheMainWindowAndItsStop()
         Dim fm As New frmMAIN
-        Dim click = Sub(b As Button)
-                        fm.Show()
-                        b.PerformClick()
-                        fm.Hide()
-                    End Sub
         Dim finished = Function() fm.sbar.Panels(0).Text = "-" AndAlso fm.listv.Items.Count = 255 AndAlso fm.listv.Items(254).ForeColor = Color.LightSteelBlue AndAlso fm.listv.Items(254).Font.Strikeout
         fm.Show()
         fm.txtSubnet.Text = "127.0.0.0"
-        click(fm.btnXScan)
-        Assert.True(ScanDone(finished))
+        fm.btnXScan.PerformClick()
+        Assert.True(Ui.WaitFor(finished, 120))
         Dim live = Texts(fm.listv.Items(0))
         Assert.Equal({"127.0.0.1", "00:00:00:00:00:00", "localhost"}, live.Take(3))
         Assert.Equal(9, live.Count(Function(t) t <> ""))
@@ -156,10 +133,10 @@ Public Class HostTests
         Assert.Equal(2, fm.listv.Items(254).SubItems.Count)
 
         ' Stopped once the addresses are listed: the phase under way ends, the later ones are skipped.
-        click(fm.btnXScan)
+        fm.btnXScan.PerformClick()
         Assert.True(Ui.WaitFor(Function() fm.listv.Items.Count = 255 AndAlso fm.listv.Items(254).ForeColor <> Color.LightSteelBlue))
-        click(fm.btnStop)
-        Assert.True(ScanDone(finished))
+        fm.btnStop.PerformClick()
+        Assert.True(Ui.WaitFor(finished, 120))
         Assert.InRange(fm.listv.Items(0).SubItems.Count, 2, 3)
         fm.Close()
     End Sub
@@ -168,11 +145,14 @@ Public Class HostTests
     Public Sub RoleScanFromTheMainWindow()
         Dim fm As New frmMAIN
         fm.Show()
-        fm.listv.Visible = False
         fm.txtSubnet.Text = "127.0.0.0"
         fm.btnRoleScan.PerformClick()
-        Assert.True(ScanDone(Function() fm.listv.Items.Count = 255 AndAlso fm.listv.Items(0).SubItems.Count = 4 AndAlso Dead(fm.listv.Items(254))))
+        Assert.True(Ui.WaitFor(Function() fm.listv.Items.Count = 255 AndAlso fm.listv.Items(0).SubItems.Count = 4 AndAlso Dead(fm.listv.Items(254)), 120))
         Assert.Equal({"127.0.0.1", "00:00:00:00:00:00", "localhost", "Standalone Workstation"}, Texts(fm.listv.Items(0)))
+        fm.mnReport.PerformClick()
+        Dim report = Application.OpenForms.OfType(Of frmRTF)().Single()
+        Assert.Equal("IP-Adresse:127.0.0.1" & vbTab & "  MAC-Adresse:00:00:00:00:00:00", report.TextBox1.Lines(0))
+        report.Close()
         fm.Close()
     End Sub
 End Class

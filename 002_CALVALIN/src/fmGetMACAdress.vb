@@ -195,7 +195,7 @@ Public Class fmGetMACAdress
         ' BeginUpdate/EndUpdate suppress repainting while rows are removed one by one.
         Me.listv.BeginUpdate()
         Dim itm As ListViewItem
-        For Each itm In Me.listv.Items
+        For Each itm In New ArrayList(Me.listv.Items)
             ' Only rows whose column 1 is empty are removed.
             If itm.SubItems(1).Text.Length <= 0 Then
                 Try
@@ -213,7 +213,7 @@ Public Class fmGetMACAdress
             Dim thEmptyMAC As Thread = Nothing
 
             Try
-                thEmptyMAC = New Threading.Thread(AddressOf Me.RemoveEmptyDNS)
+                thEmptyMAC = New Threading.Thread(Sub() Me.listv.Invoke(New MethodInvoker(AddressOf Me.RemoveEmptyDNS)))
                 thEmptyMAC.Start()
             Catch ex As Exception
 

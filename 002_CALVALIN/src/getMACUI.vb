@@ -11,7 +11,7 @@ Public Class GetMACUI
             Dim st12 As String = x.GetMACStringHex(x.GetMacAddress(IP))
             Dim lvs As New ListViewItem.ListViewSubItem
             lvs.Text = st12
-            lvi.SubItems.Add(lvs)
+            lvi.ListView.Invoke(New MethodInvoker(Sub() lvi.SubItems.Add(lvs)))
             ' Raises the shared count the scan waits on.
             tc.Tc += 1
         Catch ex As Exception

@@ -30,9 +30,9 @@ Public Class mainInterface
         ' subnet must have four dot-separated parts, or this is Nothing.
         Dim ipi As Microsoft.VisualBasic.Collection = gs.GetIPListInCollection(subnet)
         'delete listv
-        Me.listv.Clear()
+        Me.listv.Invoke(New MethodInvoker(AddressOf Me.listv.Clear))
         'change statusbar
-        Me.sbar.Panels(0).Text = "..Suche Läuft... /...searching..."
+        Me.sbar.Invoke(New MethodInvoker(Sub() Me.sbar.Panels(0).Text = "..Suche Läuft... /...searching..."))
         'For all Columns - Add name
         For Each item In itens
             currentEntry = item
@@ -41,10 +41,10 @@ Public Class mainInterface
             ch.Text = item
             ch.TextAlign = HorizontalAlignment.Left
             'Spaltenköpfe erzeugen
-            Me.listv.Columns.Add(ch)
+            Me.listv.Invoke(New MethodInvoker(Sub() Me.listv.Columns.Add(ch)))
         Next
         'status Bar ändern
-        Me.sbar.Panels(0).Text = "Suche nach MAC-Adressen... / Searching for MAC-Addresses"
+        Me.sbar.Invoke(New MethodInvoker(Sub() Me.sbar.Panels(0).Text = "Suche nach MAC-Adressen... / Searching for MAC-Addresses"))
         'Ermittle MAC-Adressen...
         For Each currentEntry In ipi
             Dim test As New GetMACUI
@@ -55,7 +55,7 @@ Public Class mainInterface
             With newItem
                 .ImageIndex = 0
             End With
-            Me.listv.Items.Add(newItem)
+            Me.listv.Invoke(New MethodInvoker(Sub() Me.listv.Items.Add(newItem)))
             test.lvi = newItem
             test.tc = tc
             ' Added before the thread starts, so the wait loop counts it.
@@ -73,7 +73,7 @@ Public Class mainInterface
         Loop
 
         'status Bar ändern
-        Me.sbar.Panels(0).Text = "Hostnamen werden ermittelt..."
+        Me.sbar.Invoke(New MethodInvoker(Sub() Me.sbar.Panels(0).Text = "Hostnamen werden ermittelt..."))
         Dim x As ListViewItem
         For Each x In Me.listv.Items
             ' Hostnamen ermitteln...
@@ -89,8 +89,8 @@ Public Class mainInterface
                      New System.Threading.Thread(New System.Threading.ThreadStart(AddressOf updates.MainHostNames))
                 objThread2.Start()
                 ' The report lists only devices with a MAC.
-                rtf.Text = rtf.Text & "IP-Adresse:" & updates.IP.ToString & _
-                vbTab & "  MAC-Adresse:" & x.SubItems(1).Text & vbCrLf
+                rtf.Invoke(New MethodInvoker(Sub() rtf.Text = rtf.Text & "IP-Adresse:" & updates.IP.ToString & _
+                vbTab & "  MAC-Adresse:" & x.SubItems(1).Text & vbCrLf))
             End If
         Next
         'Warten, bis alle Hostnamen gefunden wurden
@@ -101,13 +101,13 @@ Public Class mainInterface
 
 
         'Change color...
-        Dim td As New System.Threading.Thread(AddressOf ChangeColor)
+        Dim td As New System.Threading.Thread(Sub() Me.listv.Invoke(New MethodInvoker(AddressOf ChangeColor)))
         ' Marks rows with an empty MAC column in red with strikeout.
         td.Start()
 
         Try
             'change statusbar
-            Me.sbar.Panels(0).Text = " "
+            Me.sbar.Invoke(New MethodInvoker(Sub() Me.sbar.Panels(0).Text = " "))
 
             'Spaltenbreite anpassen
             Dim api As New insightXPE.API()
@@ -117,7 +117,7 @@ Public Class mainInterface
             ' contents.
             For i = 0 To Me.listv.Columns.Count - 1 'Spaltenweite automatisch anpassen
                 Dim result As IntPtr = _
-                insightXPE.API.SendMessage(Me.listv.Handle, lvm.LVM_SETCOLUMNWIDTH, i, lvm.LVSCW_AUTOSIZE_USEHEADER)
+                Me.listv.Invoke(New Func(Of IntPtr)(Function() insightXPE.API.SendMessage(Me.listv.Handle, lvm.LVM_SETCOLUMNWIDTH, i, lvm.LVSCW_AUTOSIZE_USEHEADER)))
             Next
         Catch ex As Exception
 

@@ -34,9 +34,9 @@ Public Class mainRoleInterface
 
         ' Clear removes the columns as well as the items, so the headers are built again on
         ' every run.
-        listv.Clear()
+        listv.Invoke(New MethodInvoker(AddressOf listv.Clear))
 
-        sbar.Panels.Item(0).Text = "..Suche Läuft... /...searching..."
+        sbar.Invoke(New MethodInvoker(Sub() sbar.Panels.Item(0).Text = "..Suche Läuft... /...searching..."))
 
         strArray = New String() {"    IP-Address   ", "     MAC-Address    ", "   System Name   ", "      Role    "}
 
@@ -50,11 +50,11 @@ Public Class mainRoleInterface
             Hd.Text = c
             Hd.TextAlign = HorizontalAlignment.Left
             Hd.Width = 150
-            listv.Columns.Add(Hd)
+            listv.Invoke(New MethodInvoker(Sub() listv.Columns.Add(Hd)))
 
         Next
 
-        sbar.Panels.Item(0).Text = "Suche nach MAC-Adressen... / Searching for MAC-Addresses"
+        sbar.Invoke(New MethodInvoker(Sub() sbar.Panels.Item(0).Text = "Suche nach MAC-Adressen... / Searching for MAC-Addresses"))
         For Each c In col
 
             Dim macUI As GetMACUI
@@ -69,7 +69,7 @@ Public Class mainRoleInterface
             End With
             ' The row is added before its worker starts, so the worker always has an item to
             ' append its sub-item to.
-            listv.Items.Add(mItem)
+            listv.Invoke(New MethodInvoker(Sub() listv.Items.Add(mItem)))
 
             macUI.lvi = mItem
             macUI.tc = tc
@@ -87,7 +87,7 @@ Public Class mainRoleInterface
             Sleep(200)
         End While
 
-        sbar.Panels.Item(0).Text = "Hostnamen werden ermittelt..."
+        sbar.Invoke(New MethodInvoker(Sub() sbar.Panels.Item(0).Text = "Hostnamen werden ermittelt..."))
 
         For Each l As ListViewItem In listv.Items
 
@@ -106,7 +106,7 @@ Public Class mainRoleInterface
                 hthr = New Thread(AddressOf modHostName.MainHostNames)
                 hthr.Start()
                 ' Logs one line per address that has a hardware address, ending in CR LF.
-                rtf.Text = rtf.Text & "IP-Adresse:" & modHostName.IP.ToString & "	" & "  MAC-Adresse:" & l.SubItems(1).Text & Chr(13) & Chr(10)
+                rtf.Invoke(New MethodInvoker(Sub() rtf.Text = rtf.Text & "IP-Adresse:" & modHostName.IP.ToString & "	" & "  MAC-Adresse:" & l.SubItems(1).Text & Chr(13) & Chr(10)))
 
             End If
 
@@ -142,11 +142,11 @@ Public Class mainRoleInterface
 
         ' Started only after the last wait, so every worker has finished writing its row
         ' before the styling pass.
-        Dim thr As New System.Threading.Thread(AddressOf ChangeColor)
+        Dim thr As New System.Threading.Thread(Sub() listv.Invoke(New MethodInvoker(AddressOf ChangeColor)))
         thr.Start()
 
         Try
-            sbar.Panels.Item(0).Text = " "
+            sbar.Invoke(New MethodInvoker(Sub() sbar.Panels.Item(0).Text = " "))
 
             Dim m_Api As insightXPE.API
             Dim msg As insightXPE.ListViewMsg
@@ -158,7 +158,7 @@ Public Class mainRoleInterface
 
             ' A width of -1 is LVSCW_AUTOSIZE, which sizes each column to its widest item.
             For iCol = 0 To listv.Columns.Count - 1
-                insightXPE.API.SendMessage(listv.Handle, msg.LVM_SETCOLUMNWIDTH, iCol, -1)
+                listv.Invoke(New Func(Of IntPtr)(Function() insightXPE.API.SendMessage(listv.Handle, msg.LVM_SETCOLUMNWIDTH, iCol, -1)))
             Next
         Catch ex As Exception
 
@@ -219,10 +219,10 @@ Public Class mainXInterface
         Dim col = New Collection
         col = ips.GetIPListInCollection(subnet)
         Dim strArray As String()
-        sbar.Panels.Item(0).Text = "-"
-        listv.Clear()
+        sbar.Invoke(New MethodInvoker(Sub() sbar.Panels.Item(0).Text = "-"))
+        listv.Invoke(New MethodInvoker(AddressOf listv.Clear))
 
-        sbar.Panels.Item(0).Text = "..Suche Läuft... /...searching..."
+        sbar.Invoke(New MethodInvoker(Sub() sbar.Panels.Item(0).Text = "..Suche Läuft... /...searching..."))
 
         ' Header order must match phase order. Each phase appends exactly one sub-item per
         ' live row, in the order the phases run.
@@ -234,12 +234,12 @@ Public Class mainXInterface
             Dim Hd As New ColumnHeader
             Hd.Text = c
             Hd.TextAlign = HorizontalAlignment.Left
-            listv.Columns.Add(Hd)
-            listv.FullRowSelect = True
+            listv.Invoke(New MethodInvoker(Sub() listv.Columns.Add(Hd)))
+            listv.Invoke(New MethodInvoker(Sub() listv.FullRowSelect = True))
         Next
 
-        sbar.Panels.Item(0).Text = "Suche nach MAC-Adressen..."
-        PBAR.Value = 0
+        sbar.Invoke(New MethodInvoker(Sub() sbar.Panels.Item(0).Text = "Suche nach MAC-Adressen..."))
+        PBAR.Invoke(New MethodInvoker(Sub() PBAR.Value = 0))
 
         If _StopRequest = False Then
 
@@ -248,8 +248,8 @@ Public Class mainXInterface
                     ' Each phase sets its own Maximum and adds 1 per row. When Value would
                     ' pass Maximum, ProgressBar throws; the Try swallows that, and the bar
                     ' stays at its last value.
-                    PBAR.Maximum = 260
-                    PBAR.Value = PBAR.Value + 1
+                    PBAR.Invoke(New MethodInvoker(Sub() PBAR.Maximum = 260))
+                    PBAR.Invoke(New MethodInvoker(Sub() PBAR.Value = PBAR.Value + 1))
                 Catch ex As Exception
                 End Try
 
@@ -262,7 +262,7 @@ Public Class mainXInterface
                     .ImageIndex = 0
                     .StateImageIndex = 0
                 End With
-                listv.Items.Add(mItem)
+                listv.Invoke(New MethodInvoker(Sub() listv.Items.Add(mItem)))
 
                 macUI.lvi = mItem
                 macUI.tc = tc
@@ -279,8 +279,8 @@ Public Class mainXInterface
                 Sleep(200)
             End While
 
-            sbar.Panels.Item(0).Text = "Hostnamen werden ermittelt..."
-            PBAR.Value = 0
+            sbar.Invoke(New MethodInvoker(Sub() sbar.Panels.Item(0).Text = "Hostnamen werden ermittelt..."))
+            PBAR.Invoke(New MethodInvoker(Sub() PBAR.Value = 0))
 
         End If
 
@@ -290,8 +290,8 @@ Public Class mainXInterface
 
                 For Each l As ListViewItem In listv.Items
                     Try
-                        PBAR.Maximum = 860
-                        PBAR.Value = PBAR.Value + 1
+                        PBAR.Invoke(New MethodInvoker(Sub() PBAR.Maximum = 860))
+                        PBAR.Invoke(New MethodInvoker(Sub() PBAR.Value = PBAR.Value + 1))
 
                     Catch ex As Exception
                     End Try
@@ -316,8 +316,8 @@ Public Class mainXInterface
                     Sleep(200)
                 End While
 
-                sbar.Panels.Item(0).Text = "CPU Infos werden ermittelt..."
-                PBAR.Value = 0
+                sbar.Invoke(New MethodInvoker(Sub() sbar.Panels.Item(0).Text = "CPU Infos werden ermittelt..."))
+                PBAR.Invoke(New MethodInvoker(Sub() PBAR.Value = 0))
             Catch ex As Exception
             End Try
 
@@ -327,8 +327,8 @@ Public Class mainXInterface
 
             For Each l As ListViewItem In listv.Items
                 Try
-                    PBAR.Maximum = 760
-                    PBAR.Value = PBAR.Value + 1
+                    PBAR.Invoke(New MethodInvoker(Sub() PBAR.Maximum = 760))
+                    PBAR.Invoke(New MethodInvoker(Sub() PBAR.Value = PBAR.Value + 1))
                 Catch ex As Exception
                 End Try
                 Dim modCPU As New modCPU
@@ -353,13 +353,13 @@ Public Class mainXInterface
 
         If _StopRequest = False Then
 
-            sbar.Panels.Item(0).Text = "OS Infos werden ermittelt..."
-            PBAR.Value = 0
+            sbar.Invoke(New MethodInvoker(Sub() sbar.Panels.Item(0).Text = "OS Infos werden ermittelt..."))
+            PBAR.Invoke(New MethodInvoker(Sub() PBAR.Value = 0))
 
             For Each l As ListViewItem In listv.Items
                 Try
-                    PBAR.Maximum = 660
-                    PBAR.Value = PBAR.Value + 1
+                    PBAR.Invoke(New MethodInvoker(Sub() PBAR.Maximum = 660))
+                    PBAR.Invoke(New MethodInvoker(Sub() PBAR.Value = PBAR.Value + 1))
                 Catch ex As Exception
                 End Try
                 Dim modOS As New modOS
@@ -380,9 +380,9 @@ Public Class mainXInterface
 
             End While
 
-            PBAR.Value = 0
+            PBAR.Invoke(New MethodInvoker(Sub() PBAR.Value = 0))
 
-            sbar.Panels.Item(0).Text = "Serial Number Infos werden ermittelt..."
+            sbar.Invoke(New MethodInvoker(Sub() sbar.Panels.Item(0).Text = "Serial Number Infos werden ermittelt..."))
 
         End If
 
@@ -390,8 +390,8 @@ Public Class mainXInterface
 
             For Each l As ListViewItem In listv.Items
                 Try
-                    PBAR.Maximum = 560
-                    PBAR.Value = PBAR.Value + 1
+                    PBAR.Invoke(New MethodInvoker(Sub() PBAR.Maximum = 560))
+                    PBAR.Invoke(New MethodInvoker(Sub() PBAR.Value = PBAR.Value + 1))
                 Catch ex As Exception
                 End Try
                 Dim modSerial As New modSerial
@@ -417,16 +417,16 @@ Public Class mainXInterface
 
         ' This reset and the status text run even after a stop request, because they sit
         ' outside the If below.
-        PBAR.Value = 0
+        PBAR.Invoke(New MethodInvoker(Sub() PBAR.Value = 0))
 
-        sbar.Panels.Item(0).Text = "Servicepack Infos werden ermittelt..."
+        sbar.Invoke(New MethodInvoker(Sub() sbar.Panels.Item(0).Text = "Servicepack Infos werden ermittelt..."))
 
         If _StopRequest = False Then
 
             For Each l As ListViewItem In listv.Items
                 Try
-                    PBAR.Maximum = 460
-                    PBAR.Value = PBAR.Value + 1
+                    PBAR.Invoke(New MethodInvoker(Sub() PBAR.Maximum = 460))
+                    PBAR.Invoke(New MethodInvoker(Sub() PBAR.Value = PBAR.Value + 1))
                 Catch ex As Exception
                 End Try
 
@@ -453,13 +453,13 @@ Public Class mainXInterface
 
         If _StopRequest = False Then
 
-            PBAR.Value = 0
-            sbar.Panels.Item(0).Text = "User Infos werden ermittelt..."
+            PBAR.Invoke(New MethodInvoker(Sub() PBAR.Value = 0))
+            sbar.Invoke(New MethodInvoker(Sub() sbar.Panels.Item(0).Text = "User Infos werden ermittelt..."))
 
             For Each l As ListViewItem In listv.Items
                 Try
-                    PBAR.Maximum = 360
-                    PBAR.Value = PBAR.Value + 1
+                    PBAR.Invoke(New MethodInvoker(Sub() PBAR.Maximum = 360))
+                    PBAR.Invoke(New MethodInvoker(Sub() PBAR.Value = PBAR.Value + 1))
                 Catch ex As Exception
                 End Try
 
@@ -485,13 +485,13 @@ Public Class mainXInterface
 
         If _StopRequest = False Then
 
-            PBAR.Value = 0
-            sbar.Panels.Item(0).Text = "Letzter Systemstart wird ermittelt..."
+            PBAR.Invoke(New MethodInvoker(Sub() PBAR.Value = 0))
+            sbar.Invoke(New MethodInvoker(Sub() sbar.Panels.Item(0).Text = "Letzter Systemstart wird ermittelt..."))
 
             For Each l As ListViewItem In listv.Items
                 Try
-                    PBAR.Maximum = 260
-                    PBAR.Value = PBAR.Value + 1
+                    PBAR.Invoke(New MethodInvoker(Sub() PBAR.Maximum = 260))
+                    PBAR.Invoke(New MethodInvoker(Sub() PBAR.Value = PBAR.Value + 1))
                 Catch ex As Exception
                 End Try
                 Dim lastboot As New modLastBoot
@@ -513,11 +513,11 @@ Public Class mainXInterface
 
         End If
 
-        ' Styling runs on its own thread, after all phases have finished or been skipped.
-        Dim thr As New System.Threading.Thread(AddressOf ChangeColor)
+        ' Styling is handed from its own thread to the window's, after all phases have finished or been skipped.
+        Dim thr As New System.Threading.Thread(Sub() listv.Invoke(New MethodInvoker(AddressOf ChangeColor)))
         thr.Start()
 
-        PBAR.Value = 0
+        PBAR.Invoke(New MethodInvoker(Sub() PBAR.Value = 0))
 
         Try
 
@@ -532,19 +532,19 @@ Public Class mainXInterface
             ' -1 is LVSCW_AUTOSIZE, fitting each column to its contents once all sub-items
             ' exist.
             For iCol = 0 To listv.Columns.Count - 1
-                insightXPE.API.SendMessage(listv.Handle, msg.LVM_SETCOLUMNWIDTH, iCol, -1)
+                listv.Invoke(New Func(Of IntPtr)(Function() insightXPE.API.SendMessage(listv.Handle, msg.LVM_SETCOLUMNWIDTH, iCol, -1)))
             Next
         Catch ex As Exception
         End Try
 
-        sbar.Panels.Item(0).Text = "-"
+        sbar.Invoke(New MethodInvoker(Sub() sbar.Panels.Item(0).Text = "-"))
         System.GC.Collect()
 
         Try
 
             ' Hidden in a Try, so a bar that can no longer be changed does not end the scan
             ' with an error.
-            PBAR.Visible = False
+            PBAR.Invoke(New MethodInvoker(Sub() PBAR.Visible = False))
         Catch ex As Exception
         End Try
 

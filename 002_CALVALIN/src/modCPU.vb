@@ -63,7 +63,7 @@ Public Class modCPU
         End Try
         Dim lvsi As New ListViewItem.ListViewSubItem()
         lvsi.Text = host
-        lvi.SubItems.Add(lvsi)
+        lvi.ListView.Invoke(New MethodInvoker(Sub() lvi.SubItems.Add(lvsi)))
         tc.Tc += 1
     End Sub
     ''' <summary>

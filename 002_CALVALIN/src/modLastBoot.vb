@@ -24,7 +24,7 @@ Sub MainLastBoot()
     Dim ls As System.Windows.Forms.ListViewItem.ListViewSubItem
     ls = New System.Windows.Forms.ListViewItem.ListViewSubItem
     ls.Text = host
-    lvi.SubItems.Add(ls)
+    lvi.ListView.Invoke(New MethodInvoker(Sub() lvi.SubItems.Add(ls)))
     ' This runs after the cell is added, on success and on failure alike, so every worker that
     ' gets here adds exactly one.
     tc.Tc += 1

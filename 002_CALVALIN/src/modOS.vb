@@ -23,7 +23,7 @@ Sub MainOSNames()
     Dim ls As System.Windows.Forms.ListViewItem.ListViewSubItem
     ls = New System.Windows.Forms.ListViewItem.ListViewSubItem
     ls.Text = host
-    lvi.SubItems.Add(ls)
+    lvi.ListView.Invoke(New MethodInvoker(Sub() lvi.SubItems.Add(ls)))
     ' Counted whether or not the lookup succeeded.
     tc.Tc += 1
 End Sub
