@@ -17,5 +17,12 @@ if ! lpstat -d 2>/dev/null | grep -q PDF; then
   lpadmin -p PDF -E -v cups-pdf:/ -P /usr/share/ppd/cups-pdf/CUPS-PDF_opt.ppd
   lpadmin -d PDF
 fi
+# The designers' font "Microsoft Sans Serif" is not here: Nimbus Sans (the stand-in for Arial) takes its
+# place, as DejaVu Sans is too tall for the text of the forms' 21-pixel buttons.
+cat > /etc/fonts/conf.d/51-microsoft-sans-serif.conf <<'EOF'
+<?xml version="1.0"?>
+<!DOCTYPE fontconfig SYSTEM "fonts.dtd">
+<fontconfig><alias><family>Microsoft Sans Serif</family><prefer><family>Nimbus Sans</family></prefer></alias></fontconfig>
+EOF
 [ -x stubs/build.sh ] && stubs/build.sh
 dotnet build Tests/Tests.vbproj -nologo -v q
