@@ -43,7 +43,7 @@ Public Module Ui
         Dim until As Date = Now.AddSeconds(seconds)
         While Not done() AndAlso Now < until
             Application.DoEvents()
-            Threading.Thread.Sleep(50)
+            Threading.Thread.Sleep(5)
         End While
         Return done()
     End Function
