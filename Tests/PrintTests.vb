@@ -27,12 +27,12 @@ Public Class PrintTests
     End Function
 
     ''' <summary>
-    ''' The band under the top margin, where date, page number and title stand, a row of text a
-    ''' row of pixels, each an Ink.
+    ''' The band under the top margin, where date, page number and title stand (or the band from
+    ''' top on, of the height given), a row of text a row of pixels, each an Ink.
     ''' </summary>
-    Private Shared Function Header(ByVal page As PreviewPageInfo) As String()
+    Private Shared Function Header(ByVal page As PreviewPageInfo, Optional ByVal top As Integer = 100, Optional ByVal height As Integer = 40) As String()
         Dim b = CType(page.Image, Drawing.Bitmap)
-        Return Enumerable.Range(100, 40).Select(Function(y) String.Concat(Enumerable.Range(0, b.Width).Select(Function(x) Ink(b.GetPixel(x, y))))).ToArray()
+        Return Enumerable.Range(top, height).Select(Function(y) String.Concat(Enumerable.Range(0, b.Width).Select(Function(x) Ink(b.GetPixel(x, y))))).ToArray()
     End Function
 
     ''' <summary>B blue, G gray, o other ink, blank for paper.</summary>
@@ -40,6 +40,15 @@ Public Class PrintTests
         If CInt(c.B) - c.R > 80 Then Return "B"c
         If c.R = c.G AndAlso c.G = c.B AndAlso c.R < 230 Then Return "G"c
         Return If(c.R < 250, "o"c, " "c)
+    End Function
+
+    ''' <summary>The preview's pages of the example's list with the first n of the rows given.</summary>
+    Private Shared Function ListPages(ByVal fm As DemoControlsExample.fmExample, ByVal rows As ListViewItem(), ByVal n As Integer) As PreviewPageInfo()
+        fm.lvHosts.Items.Clear()
+        fm.lvHosts.Items.AddRange(rows.Take(n).ToArray())
+        Dim renders As New List(Of PreviewPageInfo())
+        Ui.Run(AddressOf fm.btnListPrint.PerformClick, Answer(renders))
+        Return renders(0)
     End Function
 
     Private Shared Function CompletedJobs() As Integer
@@ -76,6 +85,16 @@ Public Class PrintTests
         Dim before = CompletedJobs()
         Ui.Run(AddressOf fm.btnTextPrint.PerformClick, Answer(renders))
         Assert.True(Ui.WaitFor(Function() CompletedJobs() > before, 60))
+
+        ' The shortest list that takes two pages: its second page holds its last row, not the
+        ' headings alone, as the list without rows shows them.
+        Dim rows = fm.lvHosts.Items.Cast(Of ListViewItem).ToArray()
+        Dim onePage = 1, twoPages = rows.Length
+        While twoPages - onePage > 1
+            Dim n = (onePage + twoPages) \ 2
+            If ListPages(fm, rows, n).Length > 1 Then twoPages = n Else onePage = n
+        End While
+        Assert.NotEqual(Header(ListPages(fm, rows, 0)(0), 140, 300), Header(ListPages(fm, rows, twoPages)(1), 140, 300))
         fm.Close()
     End Sub
 

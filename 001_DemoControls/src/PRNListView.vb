@@ -268,8 +268,9 @@ Public Class PRNListView
             End If
             ' Breaks the page once Y passes 95% of the way to the bottom margin edge; with PHeight
             ' 1100 and bottom margin 100 that is Y > 950. The check runs after a row is drawn, so
-            ' the row that crosses the line stays on this page.
-            If Y > 0.95 * (PHeight - PD.DefaultPageSettings.Margins.Bottom) Then 'sarebbe PageHeight
+            ' the row that crosses the line stays on this page. After the last row the page is
+            ' closed below, with no page of headings alone after it.
+            If Y > 0.95 * (PHeight - PD.DefaultPageSettings.Margins.Bottom) AndAlso j1 < Items.Count - 1 Then 'sarebbe PageHeight
                 X = PD.DefaultPageSettings.Margins.Left
                 ' Closes the page with vertical lines from Ytop to Y at each column's left edge,
                 ' then one at the right edge and a bottom line.

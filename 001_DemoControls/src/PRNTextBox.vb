@@ -49,12 +49,12 @@ Public Class PRNTextBox
             Dim pw As Integer = .PaperSize.Width - .Margins.Left - .Margins.Right
             X = PD.DefaultPageSettings.Margins.Left
             Y = PD.DefaultPageSettings.Margins.Top
-            e.Graphics.DrawRectangle(Pens.Blue, New Rectangle(X, Y, pw, ph))
             If PD.DefaultPageSettings.Landscape Then
                 Dim sp As Integer = ph
                 ph = pw
                 pw = sp
             End If
+            e.Graphics.DrawRectangle(Pens.Blue, New Rectangle(X, Y, pw, ph))
             ' One line is kept free. With a height of 900 and a 15-unit font, this gives 59 lines.
             LinesPerPage = CInt(Fix(ph / F.Height)) - 1
 
