@@ -47,11 +47,14 @@ Public Class HostTests
                                                       End Function)
         Assert.Equal("127.0.0.1" & vbTab & "00:00:00:00:00:00" & vbTab & vbTab & "localhost", File.ReadAllLines(saved)(0))
 
-        ' Add to Hostfile, with a backup first.
+        ' Add to Hostfile, with a backup first; with no row selected, it says so.
         Dim hosts = "/Drivers/etc/Hosts"
         If Directory.Exists("/Drivers") Then Directory.Delete("/Drivers", True)
         Directory.CreateDirectory(Path.GetDirectoryName(hosts))
         File.WriteAllText(hosts, "# hosts" & vbLf)
+        Ui.Boxes.Clear()
+        Ui.Run(AddressOf fm.btnAddToHostfile.PerformClick)
+        Assert.Equal({"|Sie haben nichts ausgewählt"}, Ui.Boxes)
         fm.listv.Items(0).Selected = True
         Ui.Boxes.Clear()
         Ui.Run(AddressOf fm.btnAddToHostfile.PerformClick, answer:=DialogResult.Yes)
@@ -60,6 +63,11 @@ Public Class HostTests
         Assert.Single(Directory.GetFiles(Path.GetDirectoryName(hosts)).Where(Function(f) f.StartsWith(hosts & ".")))
         Directory.Delete("/Drivers", True)
         fm.Close()
+
+        ' Closed while it scans, the window takes its scan's threads with it, not the program.
+        Dim exitCode As Integer
+        Assert.Contains("RETURNED", Program.Child("scan", exitCode))
+        Assert.Equal(0, exitCode)
     End Sub
 
     <Fact>
@@ -87,8 +95,11 @@ Public Class HostTests
         Dim fm As New fmNetSendMulti
         fm.Show()
         fm.TextBox1.Text = "Rundruf"
+        ' The delivery's thread changes the window only through Invoke.
+        Control.CheckForIllegalCrossThreadCalls = True
         fm.Button3.PerformClick()
         Assert.True(Ui.WaitFor(Function() fm.txtStatus.Text = "Delivery complete."))
+        Control.CheckForIllegalCrossThreadCalls = False
         Assert.Equal(2, fm.ListBox1.Items.Count)
         Assert.StartsWith("delivey failed to  nobody-here.invalid   cause: Send To not found", fm.ListBox2.Items(0))
         Assert.Equal("Delivery failed: 1 out of: 3", fm.txtEmpf.Text)

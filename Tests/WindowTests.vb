@@ -77,6 +77,8 @@ Public Class WindowTests
         Ui.Run(AddressOf fm.btnDecrypt.PerformClick)
         Assert.Equal({"Access denied|Sorry"}, Ui.Boxes)
         fm.Close()
+        ' A local account with one of the names is no domain account.
+        Assert.Contains("WINDOW:MessageBoxForm:Access denied|Sorry", Program.Child("decrypt", user:="mustermann"))
     End Sub
 
     <Fact>

@@ -164,13 +164,13 @@ Public Class fmGetMACAdress
     Private Sub sendPing()
 
         Try
-            Me.Cursor = Cursors.AppStarting
+            Me.Invoke(New MethodInvoker(Sub() Me.Cursor = Cursors.AppStarting))
 
             Dim p As New clsPing
             Dim time As Long
             p.TimeOut = 5000
             p.DataSize = 32
-            Dim HostName As String = Me.listv.SelectedItems.Item(0).SubItems(0).Text
+            Dim HostName As String = CStr(Me.Invoke(New Func(Of String)(Function() Me.listv.SelectedItems.Item(0).SubItems(0).Text)))
             p.Host = Trim(HostName)
             time = p.Ping
 
@@ -183,10 +183,10 @@ Public Class fmGetMACAdress
                 MessageBox.Show("Antwortzeit/Responsetime: " & time & "    Status:   " & "ok" & "    ", Trim(HostName), MessageBoxButtons.OK, MessageBoxIcon.Information)
             End If
 
-            Me.Cursor = Cursors.Default
+            Me.Invoke(New MethodInvoker(Sub() Me.Cursor = Cursors.Default))
         Catch ex As Exception
             ' Resets the cursor when the ping throws, for example when no row is selected.
-            Me.Cursor = Cursors.Default
+            Me.Invoke(New MethodInvoker(Sub() Me.Cursor = Cursors.Default))
         End Try
 
     End Sub
@@ -213,7 +213,7 @@ Public Class fmGetMACAdress
             Dim thEmptyMAC As Thread = Nothing
 
             Try
-                thEmptyMAC = New Threading.Thread(Sub() Me.listv.Invoke(New MethodInvoker(AddressOf Me.RemoveEmptyDNS)))
+                thEmptyMAC = New Threading.Thread(WhileOpen(Sub() Me.listv.Invoke(New MethodInvoker(AddressOf Me.RemoveEmptyDNS))))
                 thEmptyMAC.Start()
             Catch ex As Exception
 
@@ -251,7 +251,7 @@ Public Class fmGetMACAdress
         End Try
 
         Dim tmpIp As mainInterface = New mainInterface()
-        Dim th As Thread = New Threading.Thread(AddressOf tmpIp.mainStart)
+        Dim th As Thread = New Threading.Thread(WhileOpen(AddressOf tmpIp.mainStart))
         Try
             Me.Cursor = Cursors.AppStarting
             tmpIp.rtf = Me.RichTextBox1
@@ -298,7 +298,12 @@ Public Class fmGetMACAdress
     End Sub 'btnAddToFile_Click
 
     Private Sub btnAddToHostfile_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAddToHostfile.Click
-        Dim result As String = Me.listv.SelectedItems.Item(0).SubItems(0).Text + Chr(9) + Me.listv.SelectedItems.Item(0).SubItems(2).Text
+        ' Empty when no row with a host name is selected.
+        Dim result As String = ""
+        Try
+            result = Me.listv.SelectedItems.Item(0).SubItems(0).Text + Chr(9) + Me.listv.SelectedItems.Item(0).SubItems(2).Text
+        Catch ex As Exception
+        End Try
 
         If result <> "" Then
 
@@ -353,7 +358,7 @@ Public Class fmGetMACAdress
 
     Private Sub btnMainPing_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnMainPing.Click
         Try
-            Dim th As New Thread(AddressOf sendPing)
+            Dim th As New Thread(WhileOpen(AddressOf sendPing))
             th.Start()
 
         Catch ex As Exception

@@ -48,6 +48,7 @@ Public Class fmHelpNBT
         Catch ex As Exception
             MessageBox.Show("An error occurred while trying to load the document for Print Preview. Make sure you currently have access to a printer. A printer must be connected and accessible for Print Preview to work.", Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
+        objDlg.Dispose()
     End Sub
     Private Sub pdoc_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) _
         Handles pdoc.PrintPage
@@ -115,6 +116,8 @@ Public Class fmHelpNBT
             e.HasMorePages = False
             f = 0
         End If
+        printFont.Dispose()
+        sf.Dispose()
     End Sub
     Private Sub MenuItem5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem5.Click
         Dim frm As System.Windows.Forms.Form

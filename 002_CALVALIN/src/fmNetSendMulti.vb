@@ -68,7 +68,8 @@ Public Class fmNetSendMulti
         Dim MessageText As String
 
 
-        MessageText = TextBox1.Text & vbNewLine & vbNewLine & vbNewLine
+        ' Runs on a thread of its own: every read and change of the window goes through Invoke.
+        MessageText = CStr(Me.Invoke(New Func(Of String)(Function() TextBox1.Text))) & vbNewLine & vbNewLine & vbNewLine
         MessageText = MessageText & "send by NewsCast Copyright 2000-2004 LANVITRO VS-SUPPORT"
 
         Dim TmpHost As String
@@ -88,8 +89,8 @@ Public Class fmNetSendMulti
             Lesen = New IO.StreamReader(Datei)
             Lesen.BaseStream.Seek(0, IO.SeekOrigin.Begin)
 
-            Me.Cursor = Cursors.AppStarting
-            txtStatus.Text = "Delivery in process..."
+            Me.Invoke(New MethodInvoker(Sub() Me.Cursor = Cursors.AppStarting))
+            Me.Invoke(New MethodInvoker(Sub() txtStatus.Text = "Delivery in process..."))
 
             ' Peek returns -1 at the end of the stream, which ends the loop; each remaining line
             ' is taken whole as one host name.
@@ -110,13 +111,13 @@ Public Class fmNetSendMulti
                     Case "The message was successfully sent"
                         ' The time is stored once with a leading space in 24-hour HH.mm.ss form,
                         ' so the list entry and the log line carry the same stamp.
-                        txtClock.Text = " " & Format(Now, "HH.mm.ss")
-                        ListBox1.Items.Add("delivered to  " & Host & "    at  " & txtClock.Text)
+                        Me.Invoke(New MethodInvoker(Sub() txtClock.Text = " " & Format(Now, "HH.mm.ss")))
+                        Me.Invoke(New MethodInvoker(Sub() ListBox1.Items.Add("delivered to  " & Host & "    at  " & txtClock.Text)))
 
-                        ExcelLogWriterCre("delivered to  " & Host & "    at  " & txtClock.Text & "   " & SendMsg)
+                        ExcelLogWriterCre("delivered to  " & Host & "    at  " & CStr(Me.Invoke(New Func(Of String)(Function() txtClock.Text))) & "   " & SendMsg)
 
                     Case Else
-                        ListBox2.Items.Add("delivey failed to  " & Host & "   cause: " & SendMsg)
+                        Me.Invoke(New MethodInvoker(Sub() ListBox2.Items.Add("delivey failed to  " & Host & "   cause: " & SendMsg)))
                 End Select
             Loop
 
@@ -134,21 +135,23 @@ Public Class fmNetSendMulti
 
                 ' The totals come from the list boxes, which Button3 clears before each run. For
                 ' example, 7 delivered and 3 failed shows "Delivery failed: 3 out of: 10".
-                AnzahlListAd = ListBox1.Items.Count
-                AnzahlListSc = ListBox2.Items.Count
+                AnzahlListAd = CInt(Me.Invoke(New Func(Of Integer)(Function() ListBox1.Items.Count)))
+                AnzahlListSc = CInt(Me.Invoke(New Func(Of Integer)(Function() ListBox2.Items.Count)))
                 GesamteAnzahl = AnzahlListAd + AnzahlListSc
 
-                txtEmpf.Text = "Delivery failed: " & AnzahlListSc & " out of: " & GesamteAnzahl
+                Me.Invoke(New MethodInvoker(Sub() txtEmpf.Text = "Delivery failed: " & AnzahlListSc & " out of: " & GesamteAnzahl))
             Catch ex As Exception
 
             End Try
 
-            Me.Cursor = Cursors.Default
-            txtStatus.Text = "Delivery complete."
+            Me.Invoke(New MethodInvoker(Sub() Me.Cursor = Cursors.Default))
+            Me.Invoke(New MethodInvoker(Sub() txtStatus.Text = "Delivery complete."))
 
         Catch ex As Exception
             'Catch as Excaption with message and detials >>>>>>>>>>
-            Me.Cursor = Cursors.Default
+            ' The list of hosts is closed here too, so it is not left locked.
+            If Datei IsNot Nothing Then Datei.Close()
+            Me.Invoke(New MethodInvoker(Sub() Me.Cursor = Cursors.Default))
             ' On any error the cursor is reset, but the status text keeps its earlier value.
             MessageBox.Show(ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
@@ -201,7 +204,7 @@ Public Class fmNetSendMulti
 
 
         Try
-            Dim Starten As New Thread(New ThreadStart(AddressOf Deliver))
+            Dim Starten As New Thread(WhileOpen(AddressOf Deliver))
             Starten.Start()
         Catch ex As Exception
             MessageBox.Show(ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Error)

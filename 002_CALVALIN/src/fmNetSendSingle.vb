@@ -126,6 +126,7 @@ Public Class fmNetSendSingle
         Catch ex As Exception
             ' Reached mainly when net.exe cannot be started, so the text reports no messaging
             ' service and adds the exception detail.
+            Me.Cursor = Cursors.Default
             MessageBox.Show("Es ist kein Programm zum versenden" & vbCrLf & "von Nachrichten vorhanden" & vbCrLf & vbCrLf & vbCrLf & "No Messenger-Service available" & vbCrLf & ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 

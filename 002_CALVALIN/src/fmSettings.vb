@@ -19,9 +19,10 @@ Partial Public Class fmSettings
     Private Sub fmsettings_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim appSetup As AppDomainSetup = AppDomain.CurrentDomain.SetupInformation
         mstrCFGFile = appSetup.ConfigurationFile
-        ' Reuses the Load button's handler so the form opens with the settings already loaded. Any
+        ' Calls the Load button's handler so the form opens with the settings already loaded; a
+        ' PerformClick would do nothing here, as the button is not visible before Load ends. Any
         ' load error appears in a message box instead of stopping the form.
-        cmdLoadCfg.PerformClick()
+        cmdLoadCfg_Click(cmdLoadCfg, EventArgs.Empty)
 
         ' If loading failed, mcustAppSettings is still Nothing and this does nothing.
         ListCustomSettings()
@@ -208,11 +209,13 @@ Partial Public Class fmSettings
         Dim varCanDecrypt As Boolean
         Try
             ' Only these exact spellings are accepted; any other name or casing gets Access
-            ' denied.
+            ' denied. Any machine can have a local account of one of these names, so only a
+            ' domain account counts: a local account's domain is the machine's own name.
             If System.Environment.UserName = "mustermann.m" Then varCanDecrypt = True
             If Environment.UserName = "Mustermann.M" Then varCanDecrypt = True
             If Environment.UserName = "mustermann" Then varCanDecrypt = True
             If Environment.UserName = "Mustermann" Then varCanDecrypt = True
+            If Environment.UserDomainName = Environment.MachineName Then varCanDecrypt = False
             If varCanDecrypt = True Then
                 ' This decrypts whatever is in the value box, not the stored setting. Errors are
                 ' swallowed without a message.

@@ -15,7 +15,7 @@ Public Class fmHelpNBTSTAT
     End Sub
 
     Private Sub fmHelpNBTSTAT_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Me.Text = "NIC - Detaills"
+        Me.Text = "NBTSTAT"
         ' The empty Catch swallows any error here, so the form still opens with whatever text the
         ' box held.
         Try

@@ -39,7 +39,7 @@ Public Class frmMAIN
         xScan.PBAR = Me.PBAR
         xScan.subnet = Me.txtSubnet.Text
         Me.PBAR.Visible = True
-        Dim th As New Thread(AddressOf xScan.mainStart)
+        Dim th As New Thread(WhileOpen(AddressOf xScan.mainStart))
         th.Start()
     End Sub
 
@@ -49,7 +49,7 @@ Public Class frmMAIN
         roleScan.sbar = Me.sbar
         roleScan.rtf = Me.rtf
         roleScan.subnet = Me.txtSubnet.Text
-        Dim th As New Thread(AddressOf roleScan.mainStart)
+        Dim th As New Thread(WhileOpen(AddressOf roleScan.mainStart))
         th.Start()
     End Sub
 

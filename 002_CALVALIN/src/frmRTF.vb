@@ -40,6 +40,7 @@ Public Class frmRTF
         Catch ex As Exception
             MessageBox.Show(NoPrinterAvailable_1, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
+        prndialog.Dispose()
     End Sub
 
     Private Sub pdoc_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles pdoc.PrintPage
@@ -98,6 +99,8 @@ Public Class frmRTF
             e.HasMorePages = False
             CharsPrinted = 0
         End If
+        FontPrint.Dispose()
+        StrFmt.Dispose()
     End Sub
 
     Private Sub MenuItem5_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MenuItem5.Click

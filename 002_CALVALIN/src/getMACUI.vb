@@ -12,11 +12,11 @@ Public Class GetMACUI
             Dim lvs As New ListViewItem.ListViewSubItem
             lvs.Text = st12
             lvi.ListView.Invoke(New MethodInvoker(Sub() lvi.SubItems.Add(lvs)))
-            ' Raises the shared count the scan waits on.
-            tc.Tc += 1
         Catch ex As Exception
 
         End Try
+        ' Raises the shared count the scan waits on, also when the lookup or the window failed.
+        Threading.Interlocked.Increment(tc.Tc)
     End Sub
 
 End Class

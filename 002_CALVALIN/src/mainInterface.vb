@@ -101,7 +101,7 @@ Public Class mainInterface
 
 
         'Change color...
-        Dim td As New System.Threading.Thread(Sub() Me.listv.Invoke(New MethodInvoker(AddressOf ChangeColor)))
+        Dim td As New System.Threading.Thread(WhileOpen(Sub() Me.listv.Invoke(New MethodInvoker(AddressOf ChangeColor))))
         ' Marks rows with an empty MAC column in red with strikeout.
         td.Start()
 

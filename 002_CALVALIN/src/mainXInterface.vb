@@ -142,7 +142,7 @@ Public Class mainRoleInterface
 
         ' Started only after the last wait, so every worker has finished writing its row
         ' before the styling pass.
-        Dim thr As New System.Threading.Thread(Sub() listv.Invoke(New MethodInvoker(AddressOf ChangeColor)))
+        Dim thr As New System.Threading.Thread(WhileOpen(Sub() listv.Invoke(New MethodInvoker(AddressOf ChangeColor))))
         thr.Start()
 
         Try
@@ -514,7 +514,7 @@ Public Class mainXInterface
         End If
 
         ' Styling is handed from its own thread to the window's, after all phases have finished or been skipped.
-        Dim thr As New System.Threading.Thread(Sub() listv.Invoke(New MethodInvoker(AddressOf ChangeColor)))
+        Dim thr As New System.Threading.Thread(WhileOpen(Sub() listv.Invoke(New MethodInvoker(AddressOf ChangeColor))))
         thr.Start()
 
         PBAR.Invoke(New MethodInvoker(Sub() PBAR.Value = 0))

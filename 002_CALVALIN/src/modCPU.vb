@@ -63,8 +63,11 @@ Public Class modCPU
         End Try
         Dim lvsi As New ListViewItem.ListViewSubItem()
         lvsi.Text = host
-        lvi.ListView.Invoke(New MethodInvoker(Sub() lvi.SubItems.Add(lvsi)))
-        tc.Tc += 1
+        Try
+            lvi.ListView.Invoke(New MethodInvoker(Sub() lvi.SubItems.Add(lvsi)))
+        Catch ex As Exception
+        End Try
+        Threading.Interlocked.Increment(tc.Tc)
     End Sub
     ''' <summary>
     ''' Returns Nothing when the WMI connection or query throws, which leaves the cell empty

@@ -30,7 +30,10 @@ Public Class modHostName
         End Try
         Dim lvsi As New ListViewItem.ListViewSubItem()
         lvsi.Text = host
-        lvi.ListView.Invoke(New MethodInvoker(Sub() lvi.SubItems.Add(lvsi)))
-        tc.Tc += 1
+        Try
+            lvi.ListView.Invoke(New MethodInvoker(Sub() lvi.SubItems.Add(lvsi)))
+        Catch ex As Exception
+        End Try
+        Threading.Interlocked.Increment(tc.Tc)
     End Sub
 End Class

@@ -10,6 +10,6 @@ Public Class ListViewMsg
     ''' Passed as the width in LVM_SETCOLUMNWIDTH, this sizes the column to fit both its contents
     ''' and its header text.
     ''' </summary>
-    Public Const LVSCW_AUTOSIZE_USEHEADER As Integer = -1
+    Public Const LVSCW_AUTOSIZE_USEHEADER As Integer = -2
 End Class
 End Namespace
