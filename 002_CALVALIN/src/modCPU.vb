@@ -63,11 +63,7 @@ Public Class modCPU
         End Try
         Dim lvsi As New ListViewItem.ListViewSubItem()
         lvsi.Text = host
-        Try
-            lvi.ListView.Invoke(New MethodInvoker(Sub() lvi.SubItems.Add(lvsi)))
-        Catch ex As Exception
-        End Try
-        Threading.Interlocked.Increment(tc.Tc)
+        tc.AddCell(lvi, lvsi)
     End Sub
     ''' <summary>
     ''' Returns Nothing when the WMI connection or query throws, which leaves the cell empty

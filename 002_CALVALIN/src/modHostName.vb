@@ -30,10 +30,6 @@ Public Class modHostName
         End Try
         Dim lvsi As New ListViewItem.ListViewSubItem()
         lvsi.Text = host
-        Try
-            lvi.ListView.Invoke(New MethodInvoker(Sub() lvi.SubItems.Add(lvsi)))
-        Catch ex As Exception
-        End Try
-        Threading.Interlocked.Increment(tc.Tc)
+        tc.AddCell(lvi, lvsi)
     End Sub
 End Class

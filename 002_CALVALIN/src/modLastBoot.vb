@@ -24,13 +24,9 @@ Sub MainLastBoot()
     Dim ls As System.Windows.Forms.ListViewItem.ListViewSubItem
     ls = New System.Windows.Forms.ListViewItem.ListViewSubItem
     ls.Text = host
-    Try
-        lvi.ListView.Invoke(New MethodInvoker(Sub() lvi.SubItems.Add(ls)))
-    Catch ex As Exception
-    End Try
-    ' This runs after the cell is added, on success and on failure alike, and once the window is
-    ' closed too, so every worker adds exactly one.
-    Threading.Interlocked.Increment(tc.Tc)
+    ' This runs after the cell is added, on success and on failure alike, so every worker that
+    ' gets here adds exactly one.
+    tc.AddCell(lvi, ls)
 End Sub
 Dim s, stdbl, sselect As String
 Dim objWMI, objErgebnis, objInstances As Object

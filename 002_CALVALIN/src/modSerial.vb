@@ -23,12 +23,8 @@ Sub MainSerialNames()
     Dim ls As System.Windows.Forms.ListViewItem.ListViewSubItem
     ls = New System.Windows.Forms.ListViewItem.ListViewSubItem
     ls.Text = host
-    Try
-        lvi.ListView.Invoke(New MethodInvoker(Sub() lvi.SubItems.Add(ls)))
-    Catch ex As Exception
-    End Try
-    ' Counted whether or not the lookup succeeded, and once its window is closed too.
-    Threading.Interlocked.Increment(tc.Tc)
+    ' Counted whether or not the lookup succeeded.
+    tc.AddCell(lvi, ls)
 End Sub
 Dim s, stdbl, sselect As String
 Dim objWMI, objErgebnis, objInstances As Object
