@@ -4,6 +4,6 @@ set -e
 cd "$(dirname "$0")"
 ./setup.sh
 source ./env.sh
-exe=002_CALVALIN/src/bin/Debug/net48/CALVALIN.exe
-[ "$1" = demo ] && exe=001_DemoControls/example/bin/Debug/net48/DemoControlsExample.exe
+exe=CALVALIN/src/bin/Debug/net48/CALVALIN.exe
+[ "$1" = demo ] && exe=DemoControls/example/bin/Debug/net48/DemoControlsExample.exe
 if [ -n "$DISPLAY" ]; then exec mono "$exe"; else exec xvfb-run -a -s "-screen 0 1280x1024x24" mono "$exe"; fi
