@@ -8,9 +8,9 @@ Public Class GetMACUI
         Try
 
             Dim x As New GetMac
-            Dim st12 As String = x.GetMACStringHex(x.GetMacAddress(IP))
+            Dim mac As String = x.GetMACStringHex(x.GetMacAddress(IP))
             Dim lvs As New ListViewItem.ListViewSubItem
-            lvs.Text = st12
+            lvs.Text = mac
             lvi.ListView.Invoke(New MethodInvoker(Sub() lvi.SubItems.Add(lvs)))
         Catch ex As Exception
 

@@ -47,8 +47,8 @@ Public Class mainInterface
         Me.sbar.Invoke(New MethodInvoker(Sub() Me.sbar.Panels(0).Text = "Suche nach MAC-Adressen... / Searching for MAC-Addresses"))
         'Ermittle MAC-Adressen...
         For Each currentEntry In ipi
-            Dim test As New GetMACUI
-            test.IP = currentEntry
+            Dim macUI As New GetMACUI
+            macUI.IP = currentEntry
             ' The IP is SubItems(0). The MAC worker adds SubItems(1), which later code reads by
             ' index.
             Dim newItem As New ListViewItem(currentEntry)
@@ -56,13 +56,13 @@ Public Class mainInterface
                 .ImageIndex = 0
             End With
             Me.listv.Invoke(New MethodInvoker(Sub() Me.listv.Items.Add(newItem)))
-            test.lvi = newItem
-            test.tc = tc
+            macUI.lvi = newItem
+            macUI.tc = tc
             ' Added before the thread starts, so the wait loop counts it.
-            mcol.Add(test)
+            mcol.Add(macUI)
             'Starte MultiThreadingobjekte
             objThread = _
-            New System.Threading.Thread(New System.Threading.ThreadStart(AddressOf test.main))
+            New System.Threading.Thread(New System.Threading.ThreadStart(AddressOf macUI.main))
             ' One thread per host, up to 255 at once.
             objThread.Start()
         Next
@@ -77,19 +77,19 @@ Public Class mainInterface
         Dim x As ListViewItem
         For Each x In Me.listv.Items
             ' Hostnamen ermitteln...
-            Dim updates As New modHostName
+            Dim modHostName As New modHostName
             ' Only devices that answered with a MAC get a host name lookup.
             If x.SubItems(1).Text.Length > 0 Then
-                updates.IP = x.SubItems(0).Text
-                updates.lvi = x
-                updates.tc = tc
+                modHostName.IP = x.SubItems(0).Text
+                modHostName.lvi = x
+                modHostName.tc = tc
                 ' Added so the second wait loop also waits for this lookup.
-                mcol.Add(updates)
+                mcol.Add(modHostName)
                 Dim objThread2 As _
-                     New System.Threading.Thread(New System.Threading.ThreadStart(AddressOf updates.MainHostNames))
+                     New System.Threading.Thread(New System.Threading.ThreadStart(AddressOf modHostName.MainHostNames))
                 objThread2.Start()
                 ' The report lists only devices with a MAC.
-                rtf.Invoke(New MethodInvoker(Sub() rtf.Text = rtf.Text & "IP-Adresse:" & updates.IP.ToString & _
+                rtf.Invoke(New MethodInvoker(Sub() rtf.Text = rtf.Text & "IP-Adresse:" & modHostName.IP & _
                 vbTab & "  MAC-Adresse:" & x.SubItems(1).Text & vbCrLf))
             End If
         Next
@@ -110,13 +110,11 @@ Public Class mainInterface
             Me.sbar.Invoke(New MethodInvoker(Sub() Me.sbar.Panels(0).Text = " "))
 
             'Spaltenbreite anpassen
-            Dim api As New insightXPE.API()
             Dim lvm As New insightXPE.ListViewMsg
             Dim i As Integer
             ' Done after all rows and host names are filled in, so the widths fit the final
             ' contents.
             For i = 0 To Me.listv.Columns.Count - 1 'Spaltenweite automatisch anpassen
-                Dim result As IntPtr = _
                 Me.listv.Invoke(New Func(Of IntPtr)(Function() insightXPE.API.SendMessage(Me.listv.Handle, lvm.LVM_SETCOLUMNWIDTH, i, lvm.LVSCW_AUTOSIZE_USEHEADER)))
             Next
         Catch ex As Exception

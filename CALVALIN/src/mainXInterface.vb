@@ -28,8 +28,7 @@ Public Class mainRoleInterface
         System.GC.Collect()
         Dim mthr As Thread
         Dim ips = New GetSubnetList
-        Dim col = New Collection
-        col = ips.GetIPListInCollection(subnet)
+        Dim col = ips.GetIPListInCollection(subnet)
         Dim strArray As String()
 
         ' Clear removes the columns as well as the items, so the headers are built again on
@@ -106,7 +105,7 @@ Public Class mainRoleInterface
                 hthr = New Thread(AddressOf modHostName.MainHostNames)
                 hthr.Start()
                 ' Logs one line per address that has a hardware address, ending in CR LF.
-                rtf.Invoke(New MethodInvoker(Sub() rtf.Text = rtf.Text & "IP-Adresse:" & modHostName.IP.ToString & "	" & "  MAC-Adresse:" & l.SubItems(1).Text & Chr(13) & Chr(10)))
+                rtf.Invoke(New MethodInvoker(Sub() rtf.Text = rtf.Text & "IP-Adresse:" & modHostName.IP & vbTab & "  MAC-Adresse:" & l.SubItems(1).Text & vbCrLf))
 
             End If
 
@@ -127,7 +126,7 @@ Public Class mainRoleInterface
                     modRole.lvi = q
                     modRole.tc = tc
                     mcol.Add(modRole)
-                    srthr = New Thread(AddressOf modRole.MainSerialNames)
+                    srthr = New Thread(AddressOf modRole.MainRoleNames)
                     srthr.Start()
                 End If
             Catch ex As Exception
@@ -148,11 +147,9 @@ Public Class mainRoleInterface
         Try
             sbar.Invoke(New MethodInvoker(Sub() sbar.Panels.Item(0).Text = " "))
 
-            Dim m_Api As insightXPE.API
             Dim msg As insightXPE.ListViewMsg
             Dim iCol As Integer
 
-            m_Api = New insightXPE.API
             'create List View Message
             msg = New insightXPE.ListViewMsg
 
@@ -216,8 +213,7 @@ Public Class mainXInterface
         System.GC.Collect()
         Dim mthr As Thread
         Dim ips = New GetSubnetList
-        Dim col = New Collection
-        col = ips.GetIPListInCollection(subnet)
+        Dim col = ips.GetIPListInCollection(subnet)
         Dim strArray As String()
         sbar.Invoke(New MethodInvoker(Sub() sbar.Panels.Item(0).Text = "-"))
         listv.Invoke(New MethodInvoker(AddressOf listv.Clear))
@@ -521,11 +517,9 @@ Public Class mainXInterface
 
         Try
 
-            Dim m_Api As insightXPE.API
             Dim msg As insightXPE.ListViewMsg
             Dim iCol As Integer
 
-            m_Api = New insightXPE.API
             'create List View Message
             msg = New insightXPE.ListViewMsg
 

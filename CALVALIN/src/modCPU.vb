@@ -73,15 +73,10 @@ Public Class modCPU
         Try
             objWMI = GetObject("winmgmts:\\" & Hostname)
             objErgebnis = objWMI.InstancesOf("Win32_Processor")
-            Dim s4n As String
             ' With several processors, the name of the last instance wins.
             For Each objInstances In objErgebnis
                 Try
-                    s4n = objInstances.Name.ToString
-                    ' StartsWith("") is true for any string, so leading spaces are always
-                    ' trimmed.
-                    If s4n.StartsWith("") Then s4n = LTrim(s4n)
-                    s = s4n
+                    s = LTrim(objInstances.Name.ToString)
                 Catch ex As Exception
                 End Try
             Next

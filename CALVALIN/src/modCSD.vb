@@ -58,7 +58,7 @@ Public Class modCSD
             entry = GetHostByAddress(IP)
             ' WMI is reached through the reverse-resolved name. A failed reverse lookup gives
             ' the n.a. text.
-            host = osINFO(entry.HostName)
+            host = CSDINFO(entry.HostName)
         Catch ex As Exception
             host = "unbekannt/n.a."
         End Try
@@ -66,18 +66,15 @@ Public Class modCSD
         lvsi.Text = host
         tc.AddCell(lvi, lvsi)
     End Sub
-    Function osINFO(ByVal Hostname As String)
+    Function CSDINFO(ByVal Hostname As String)
         Try
             objWMI = GetObject("winmgmts:\\" & Hostname)
             objErgebnis = objWMI.InstancesOf("Win32_OperatingSystem")
-            Dim s4n As String
             For Each objInstances In objErgebnis
                 Try
                     ' If reading this property throws, the instance is skipped and s keeps its
                     ' earlier value.
-                    s4n = objInstances.CSDVersion.ToString
-                    If s4n.StartsWith("") Then s4n = LTrim(s4n)
-                    s = s4n
+                    s = LTrim(objInstances.CSDVersion.ToString)
                 Catch ex As Exception
                 End Try
             Next

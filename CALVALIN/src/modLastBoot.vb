@@ -11,13 +11,13 @@ Public tc As ThreadCounter
 Public rtf As RichTextBox
 ''' <summary>
 ''' Runs once per list row as a worker. It does a reverse DNS lookup on IP, then a WMI query on the
-''' resolved name. The placeholder text appears only when the DNS lookup throws, because CPUINFO
-''' catches its own errors and returns Nothing instead.
+''' resolved name. The placeholder text appears only when the DNS lookup throws, because
+''' LastBootINFO catches its own errors and returns Nothing instead.
 ''' </summary>
 Sub MainLastBoot()
     Try
         entry = System.Net.Dns.GetHostByAddress(IP)
-        host = CPUINFO(entry.HostName)
+        host = LastBootINFO(entry.HostName)
     Catch ex As Exception
         host = "unbekannt/n.a."
     End Try
@@ -40,7 +40,7 @@ Dim strWQL As New System.Management.ObjectQuery
 Dim collResult, collResult2, objDevice As Object
 Dim s4DT As String
 Dim reg, key, subkey As RegistryKey
-Function CPUINFO(ByVal Hostname As String)
+Function LastBootINFO(ByVal Hostname As String)
     Try
         objWMI = GetObject("winmgmts:\\" & Hostname)
         objErgebnis = objWMI.InstancesOf("Win32_OperatingSystem")
@@ -48,9 +48,7 @@ Function CPUINFO(ByVal Hostname As String)
         ' call on this object stored.
         For Each objInstances In objErgebnis
             Try
-                Dim sop As String = objInstances.LastBootUpTime.ToString
-                If sop.StartsWith("") = True Then sop = LTrim(sop)
-                s = WmiToDT(sop)
+                s = WmiToDT(LTrim(objInstances.LastBootUpTime.ToString))
             Catch ex As Exception
             End Try
 

@@ -16,7 +16,7 @@ Public rtf As RichTextBox
 Sub MainNETNames()
     Try
         entry = System.Net.Dns.GetHostByAddress(IP)
-        host = CPUINFO(entry.HostName)
+        host = UserINFO(entry.HostName)
     Catch ex As Exception
         host = "unbekannt/n.a."
     End Try
@@ -38,7 +38,7 @@ Dim strWQL As New System.Management.ObjectQuery
 Dim collResult, collResult2, objDevice As Object
 Dim s4DT As String
 Dim reg, key, subkey As RegistryKey
-Function CPUINFO(ByVal Hostname As String)
+Function UserINFO(ByVal Hostname As String)
     Try
         objWMI = GetObject("winmgmts:\\" & Hostname)
         ' There is one instance per user login profile, so the cell shows the Name of the last
@@ -46,9 +46,7 @@ Function CPUINFO(ByVal Hostname As String)
         objErgebnis = objWMI.InstancesOf("Win32_NetworkLoginProfile")
         For Each objInstances In objErgebnis
             Try
-                Dim sop As String = objInstances.Name.ToString
-                If sop.StartsWith("") = True Then sop = LTrim(sop)
-                s = sop
+                s = LTrim(objInstances.Name.ToString)
             Catch ex As Exception
             End Try
 

@@ -46,9 +46,7 @@ Function osINFO(ByVal Hostname As String)
             Try
                 ' Caption holds the operating system name. With several instances the last one
                 ' wins, and with none s keeps an earlier value.
-                Dim sop As String = objInstances.Caption.ToString
-                If sop.StartsWith("") = True Then sop = LTrim(sop)
-                s = sop
+                s = LTrim(objInstances.Caption.ToString)
             Catch ex As Exception
             End Try
 

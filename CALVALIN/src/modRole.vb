@@ -9,7 +9,7 @@ Dim dns As Dns, entry As IPHostEntry
 Dim ainfo As New AssemblyInfo
 Public tc As ThreadCounter
 Public rtf As RichTextBox
-Sub MainSerialNames()
+Sub MainRoleNames()
     Try
         entry = System.Net.Dns.GetHostByAddress(IP)
         host = CurrentRole(entry.HostName)

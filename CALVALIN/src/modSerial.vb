@@ -16,7 +16,7 @@ Public rtf As RichTextBox
 Sub MainSerialNames()
     Try
         entry = System.Net.Dns.GetHostByAddress(IP)
-        host = osINFO(entry.HostName)
+        host = SerialINFO(entry.HostName)
     Catch ex As Exception
         host = "unbekannt/n.a."
     End Try
@@ -38,7 +38,7 @@ Dim strWQL As New System.Management.ObjectQuery
 Dim collResult, collResult2, objDevice As Object
 Dim s4DT As String
 Dim reg, key, subkey As RegistryKey
-Function osINFO(ByVal Hostname As String)
+Function SerialINFO(ByVal Hostname As String)
     Try
         objWMI = GetObject("winmgmts:\\" & Hostname)
         objErgebnis = objWMI.InstancesOf("Win32_OperatingSystem")
@@ -46,9 +46,7 @@ Function osINFO(ByVal Hostname As String)
             Try
                 ' This is the serial number of the operating system installation, not of the
                 ' hardware. With several instances the last one wins.
-                Dim sop As String = objInstances.SerialNumber.ToString
-                If sop.StartsWith("") = True Then sop = LTrim(sop)
-                s = sop
+                s = LTrim(objInstances.SerialNumber.ToString)
             Catch ex As Exception
             End Try
 
