@@ -24,7 +24,7 @@ Public Class AssemblyInfo
 
             'Obtener el Nombre del Ensamblado
 
-            Return myType.Assembly.GetName().Name.ToString()
+            Return myType.Assembly.GetName().Name
 
         End Get
 
@@ -36,7 +36,7 @@ Public Class AssemblyInfo
 
             'Obtener el Nombre Completo del Ensamblado
 
-            Return myType.Assembly.GetName().FullName.ToString()
+            Return myType.Assembly.GetName().FullName
 
         End Get
 

@@ -83,7 +83,7 @@ Public Class GetMac
         Dim tmp As String
 
         ' "x" gives lowercase hex with no padding, so 10 becomes "a" and is padded to "0a".
-        tmp = CStr(Format(c, "x"))
+        tmp = Format(c, "x")
 
         Select Case Len(tmp)
             Case 0

@@ -72,7 +72,6 @@ Public Class NetSend
             Case Else
                 sMsg = "Unknown error executing command."
         End Select
-        GetNetSendMessageStatus = sMsg
         Return sMsg
     End Function
 End Class

@@ -47,11 +47,7 @@ Public Class fmAutostartHelpLM
 
     End Sub
 
-    ''' <summary>
-    ''' The handler name matches the other class, but only the Handles clause ties it to this form's
-    ''' Load.
-    ''' </summary>
-    Private Sub fmAutoStartHelp_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub fmAutostartHelpLM_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.Text = "Autostart / Startup for System:    " + System.Environment.MachineName
         TextBox1.Text = "Hier sehen Sie Programme, die beim Systemstart von allen Usern ausgeführt werden. Im unteren Fenster sehen sie die Anwendungen, die alle Benutzer beim Systemstart bzw. nach der Anmeldung ausführen. Diese Programme müssen nicht unter Autostart liegen. Der Eintrag in der  Registry führt dazu, dass automatisch die zugehörige Application " & vbCrLf + _
             "ausgeführt wird. Wenn Sie im oberen Fenster auf ein Symbol klicken,  " & vbCrLf + _

@@ -73,8 +73,8 @@ Public Class fmGetMACAdress
         sw.Close()
     End Function
 
-    Function ExcelLogWriterCre(ByVal UserData As String)
-        Dim strPath As String = Environment.GetFolderPath(Environment.SpecialFolder.System).ToString + "\Drivers\etc"
+    Function HostsFileWriter(ByVal UserData As String)
+        Dim strPath As String = Environment.GetFolderPath(Environment.SpecialFolder.System) + "\Drivers\etc"
         Dim strFileName As String = "Hosts"
         Try
             CheckDir(strPath)
@@ -129,22 +129,22 @@ Public Class fmGetMACAdress
         End If
     End Function
 
-    Function drscan()
+    Function HostsEntry()
 
 
         Try
             ' Takes column 0 and column 2 of the first selected row, separated by a tab. With no
             ' selection, the message is shown and the function returns Nothing.
-            Dim result As String = Me.listv.SelectedItems.Item(0).SubItems(0).Text + Chr(9) + Me.listv.SelectedItems.Item(0).SubItems(2).Text
+            Dim result As String = Me.listv.SelectedItems.Item(0).SubItems(0).Text + vbTab + Me.listv.SelectedItems.Item(0).SubItems(2).Text
 
             Return result
         Catch ex As Exception
-            MessageBox.Show(ex.Message + Chr(13) + Chr(10) + ex.Source + Chr(13) + Chr(10) + ex.HelpLink, "", MessageBoxButtons.OK, MessageBoxIcon.Information)
+            MessageBox.Show(ex.Message + vbCrLf + ex.Source + vbCrLf + ex.HelpLink, "", MessageBoxButtons.OK, MessageBoxIcon.Information)
 
         End Try
     End Function
 
-    Function drscanDNS(ByVal filename As String)
+    Function SaveListWithDNS(ByVal filename As String)
         ''save with dns
         Dim itm As ListViewItem
         For Each itm In Me.listv.Items
@@ -152,7 +152,7 @@ Public Class fmGetMACAdress
                 ' The text already ends in CR LF and WriteLine adds its own line break, so every
                 ' entry is followed by an empty line. A failing item is skipped and the rest are
                 ' still written.
-                Me.ExcelLogWriterFile(itm.Text + Chr(9) + itm.SubItems(1).Text + Chr(9) + Chr(9) + itm.SubItems(2).Text + Chr(13) + Chr(10), filename)
+                Me.ExcelLogWriterFile(itm.Text + vbTab + itm.SubItems(1).Text + vbTab + vbTab + itm.SubItems(2).Text + vbCrLf, filename)
 
             Catch ex As Exception
             End Try
@@ -225,7 +225,7 @@ Public Class fmGetMACAdress
 
     Private Sub fmGetMACAdress_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim strHostName As String
-        strHostName = System.Net.Dns.GetHostName().ToString()
+        strHostName = System.Net.Dns.GetHostName()
 
         ' Uses the first address the host name resolves to. Setting this text also fires
         ' txtOwnIP_TextChanged, which replaces the designer default in txtVLAN with this address.
@@ -250,14 +250,14 @@ Public Class fmGetMACAdress
 
         End Try
 
-        Dim tmpIp As mainInterface = New mainInterface()
-        Dim th As Thread = New Threading.Thread(WhileOpen(AddressOf tmpIp.mainStart))
+        Dim scan As mainInterface = New mainInterface()
+        Dim th As Thread = New Threading.Thread(WhileOpen(AddressOf scan.mainStart))
         Try
             Me.Cursor = Cursors.AppStarting
-            tmpIp.rtf = Me.RichTextBox1
-            tmpIp.listv = Me.listv
-            tmpIp.sbar = Me.SBar
-            tmpIp.subnet = Me.txtVLAN.Text
+            scan.rtf = Me.RichTextBox1
+            scan.listv = Me.listv
+            scan.sbar = Me.SBar
+            scan.subnet = Me.txtVLAN.Text
             ' Start returns immediately, so the cursor below is reset as soon as the scan thread
             ' starts, not when the scan finishes.
             th.Start()
@@ -269,7 +269,7 @@ Public Class fmGetMACAdress
             Me.Cursor = Cursors.Default
 
 
-            MessageBox.Show(ex.Source + Chr(13) + Chr(10) + ex.HelpLink + ex.Source)
+            MessageBox.Show(ex.Source + vbCrLf + ex.HelpLink + ex.Source)
         End Try
 
 
@@ -290,7 +290,7 @@ Public Class fmGetMACAdress
         End With
 
         Try
-            drscanDNS(tmpFilename)
+            SaveListWithDNS(tmpFilename)
         Catch ex As Exception
         End Try
 
@@ -301,7 +301,7 @@ Public Class fmGetMACAdress
         ' Empty when no row with a host name is selected.
         Dim result As String = ""
         Try
-            result = Me.listv.SelectedItems.Item(0).SubItems(0).Text + Chr(9) + Me.listv.SelectedItems.Item(0).SubItems(2).Text
+            result = Me.listv.SelectedItems.Item(0).SubItems(0).Text + vbTab + Me.listv.SelectedItems.Item(0).SubItems(2).Text
         Catch ex As Exception
         End Try
 
@@ -311,7 +311,7 @@ Public Class fmGetMACAdress
 
                 Dim strFileName As String = "Hosts"
 
-                Dim strPath As String = Environment.GetFolderPath(Environment.SpecialFolder.System).ToString + "\Drivers\etc\" + strFileName
+                Dim strPath As String = Environment.GetFolderPath(Environment.SpecialFolder.System) + "\Drivers\etc\" + strFileName
                 Try
                     ' The backup name carries only the time of day, for example Hosts.14-05-09. A
                     ' second backup within the same second targets an existing file, File.Copy
@@ -326,13 +326,13 @@ Public Class fmGetMACAdress
 
                 ' The entry is appended whether or not the backup succeeded.
                 Try
-                    ExcelLogWriterCre(drscan())
+                    HostsFileWriter(HostsEntry())
                 Catch ex As Exception
 
                 End Try
             Else
                 Try
-                    ExcelLogWriterCre(drscan())
+                    HostsFileWriter(HostsEntry())
                 Catch ex As Exception
 
                 End Try

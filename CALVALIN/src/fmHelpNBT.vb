@@ -54,7 +54,7 @@ Public Class fmHelpNBT
         Handles pdoc.PrintPage
         ' Holds the character offset into the print text across PrintPage calls, so each page
         ' continues where the last one stopped.
-        Static f As Int32
+        Static charsPrinted As Int32
         Dim printFont As Font = New Font("Courier New", 10)
         'figure out how many lines can fit on 1 page.  since font is 
         'monospaced, this is the height of the rectangle divided by font height
@@ -83,7 +83,7 @@ Public Class fmHelpNBT
         linesPerPage = CInt(h / printFont.Height)
         Dim rpp As RectangleF = New RectangleF(l, t, w, h)
 
-        Dim measuredHeight As Int32
+        Dim charsFitted As Int32
         Dim lineCnt As Int32
         'get the lines we'll be printing for this page.
         Dim sf As StringFormat = New StringFormat(StringFormatFlags.LineLimit)
@@ -98,23 +98,22 @@ Public Class fmHelpNBT
         Dim lines As String = ausdruckdat & vbCrLf & benutzerdat & vbCrLf & Dokuname
         'measure the text we have given our dimensions
         e.Graphics.MeasureString( _
-                            Mid(lines, f + 1), printFont, _
+                            Mid(lines, charsPrinted + 1), printFont, _
                             New SizeF(w, h), _
                             sf, _
-                            measuredHeight, lineCnt)
+                            charsFitted, lineCnt)
 
         'ok, now draw it
-        e.Graphics.DrawString(Mid(lines, f + 1), printFont, Brushes.Black, rpp, sf)
+        e.Graphics.DrawString(Mid(lines, charsPrinted + 1), printFont, Brushes.Black, rpp, sf)
         'increment the cursor so it points to the next page to print
-        f += measuredHeight
-        ' MeasureString fills measuredHeight with the count of characters that fit, not a height,
-        ' so f advances by characters. Once f reaches the text length, it is reset to 0 so the
-        ' next print or preview starts at the first character.
-        If f < lines.Length Then
+        charsPrinted += charsFitted
+        ' Once charsPrinted reaches the text length, it is reset to 0 so the next print or preview
+        ' starts at the first character.
+        If charsPrinted < lines.Length Then
             e.HasMorePages = True
         Else
             e.HasMorePages = False
-            f = 0
+            charsPrinted = 0
         End If
         printFont.Dispose()
         sf.Dispose()

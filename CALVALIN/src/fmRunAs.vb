@@ -40,7 +40,7 @@ Partial Public Class fmRunAs
         ' tool under the other account.
         Me.txtCommand.Text = Application.ExecutablePath
         Me.txtUserName.Text = "Administrator"
-        Me.txtDomain.Text = System.Environment.UserDomainName.ToString
+        Me.txtDomain.Text = System.Environment.UserDomainName
     End Sub
 
 End Class

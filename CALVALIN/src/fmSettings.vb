@@ -128,7 +128,7 @@ Partial Public Class fmSettings
         End If
     End Sub
 
-    Private Sub frmMain_Closing(ByVal sender As Object, ByVal e As CancelEventArgs) Handles MyBase.Closing
+    Private Sub fmSettings_Closing(ByVal sender As Object, ByVal e As CancelEventArgs) Handles MyBase.Closing
         ' True keeps this from touching controls while the form is closing.
         UnloadConfigSettings(True)
     End Sub
@@ -237,7 +237,7 @@ Partial Public Class fmSettings
         DeCrypttxt = strValue
     End Function
 
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCrypt.Click
+    Private Sub btnCrypt_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCrypt.Click
         Try
             ' Cancel returns an empty string, which is still encrypted into the value box. The
             ' result reaches the settings only through Add or Update.
