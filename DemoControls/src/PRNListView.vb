@@ -200,7 +200,7 @@ Public Class PRNListView
             ' Scales each column's on-screen width to fill the printable width, after reserving
             ' one padding per column. For example, columns 100 and 300 wide, PageWidth 650 and
             ' padding 5 leave 640: the cells get 160 and 480, which are drawn 165 and 485 wide.
-            cellWidth = Convert.ToInt32((ColumnWidths(i) * (PageWidth - (Columns.Count - 0) * _ColumnPadding)) / TotalConstantWidth)
+            cellWidth = Convert.ToInt32((ColumnWidths(i) * (PageWidth - Columns.Count * _ColumnPadding)) / TotalConstantWidth)
             Dim cellSize As SizeF = e.Graphics.MeasureString(cellText, F)
             ' The header height is capped at _maxCellLines lines of the control font.
             cellSize.Height = Math.Min(cellSize.Height, F.GetHeight(e.Graphics) * _maxCellLines)
@@ -209,7 +209,7 @@ Public Class PRNListView
             ' The border includes the padding; the text rectangle below is inset by the padding on
             ' the left.
             Dim rect1 As New Rectangle(X, Y, cellWidth + _ColumnPadding, cellHeight)
-            Dim rectF1 As New RectangleF(X + _ColumnPadding, Y, cellWidth - 1 * _ColumnPadding, cellHeight)
+            Dim rectF1 As New RectangleF(X + _ColumnPadding, Y, cellWidth - _ColumnPadding, cellHeight)
             e.Graphics.DrawRectangle(LinePen, rect1)
             Dim Alignment As HorizontalAlignment = Columns(i).TextAlign
             Select Case Alignment
@@ -233,7 +233,7 @@ Public Class PRNListView
             ' columns.
             For i1 As Integer = 0 To Items(j1).SubItems.Count - 1
                 cellText = Items(j1).SubItems(i1).Text
-                cellWidth = Convert.ToInt32((ColumnWidths(i1) * (PageWidth - (Columns.Count - 0) * _ColumnPadding)) / TotalConstantWidth)
+                cellWidth = Convert.ToInt32((ColumnWidths(i1) * (PageWidth - Columns.Count * _ColumnPadding)) / TotalConstantWidth)
                 Dim cellF As Font = Items(j1).Font
                 Dim cellS As New SizeF(cellWidth - _ColumnPadding, 100)
                 Dim cellSize As SizeF = e.Graphics.MeasureString(cellText, cellF, cellS, SF)
@@ -277,7 +277,7 @@ Public Class PRNListView
                 For Ix As Integer = 0 To Columns.Count - 1
 
                     e.Graphics.DrawLine(New Pen(_borderColor), X, Ytop, X, Y)
-                    cellWidth = Convert.ToInt32((ColumnWidths(Ix) * (PageWidth - (Columns.Count - 0) * _ColumnPadding)) / TotalConstantWidth)
+                    cellWidth = Convert.ToInt32((ColumnWidths(Ix) * (PageWidth - Columns.Count * _ColumnPadding)) / TotalConstantWidth)
                     X += cellWidth + _ColumnPadding
                 Next
                 e.Graphics.DrawLine(New Pen(_borderColor), X, Ytop, X, Y)
@@ -295,7 +295,7 @@ Public Class PRNListView
         ' Closes the last page the same way, from Ytop down to the last row.
         For Ix As Integer = 0 To Columns.Count - 1
             e.Graphics.DrawLine(New Pen(_borderColor), X, Ytop, X, Y)
-            cellWidth = Convert.ToInt32((ColumnWidths(Ix) * (PageWidth - (Columns.Count - 0) * _ColumnPadding)) / TotalConstantWidth)
+            cellWidth = Convert.ToInt32((ColumnWidths(Ix) * (PageWidth - Columns.Count * _ColumnPadding)) / TotalConstantWidth)
             X += cellWidth + _ColumnPadding
         Next
         e.Graphics.DrawLine(New Pen(_borderColor), X, Ytop, X, Y)

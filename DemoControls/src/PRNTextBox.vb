@@ -89,8 +89,8 @@ Public Class PRNTextBox
                 ' feed so a word is not split across pages; the break character stays on this
                 ' page. If none is found, only one character goes to this page.
                 If LineNo = LinesPerPage AndAlso CharCounter + IndexFirstCharForPage < Me.Text.Length Then
-                    If (Not Me.Text.Substring(CharCounter + IndexFirstCharForPage, 1) = " ") And (Not Me.Text.Substring(CharCounter + IndexFirstCharForPage, 1) = Chr(10)) Then
-                        While IndexFirstCharForPage > 0 AndAlso Me.Text.Substring(CharCounter + IndexFirstCharForPage, 1) <> " " AndAlso Me.Text.Substring(CharCounter + IndexFirstCharForPage, 1) <> Chr(10)
+                    If (Not Me.Text.Substring(CharCounter + IndexFirstCharForPage, 1) = " ") And (Not Me.Text.Substring(CharCounter + IndexFirstCharForPage, 1) = vbLf) Then
+                        While IndexFirstCharForPage > 0 AndAlso Me.Text.Substring(CharCounter + IndexFirstCharForPage, 1) <> " " AndAlso Me.Text.Substring(CharCounter + IndexFirstCharForPage, 1) <> vbLf
                             IndexFirstCharForPage -= 1
                         End While
                         IndexFirstCharForPage += 1
