@@ -1,7 +1,7 @@
 Imports System.Drawing
 
 ''' <summary>
-''' Jobs 4 to 9 through the stand-ins of stubs/, their windows shown as a user sees them.
+''' The scans, the messages and Run as through the stand-ins of stubs/, their windows shown as a user sees them.
 ''' </summary>
 <Collection("ui")>
 Public Class HostTests

@@ -1,6 +1,6 @@
 Imports System.Drawing.Printing
 
-''' <summary>Jobs 10, 11, 13 and 14: preview and print on the cups-pdf printer.</summary>
+''' <summary>Preview and print on the cups-pdf printer: report, help and the DemoControls example.</summary>
 <Collection("ui")>
 Public Class PrintTests
     ''' <summary>

@@ -1,6 +1,6 @@
 Imports System.Globalization
 
-''' <summary>Job 1: the start, its licence and trial check, then the main window.</summary>
+''' <summary>The start, its licence and trial check, then the main window.</summary>
 <Collection("ui")>
 Public Class StartTests
     Shared ReadOnly TrialHome As String = Path.Combine(Path.GetTempPath(), "calvalin-trial-" & Guid.NewGuid().ToString("N"))

@@ -1,4 +1,4 @@
-''' <summary>Jobs 2, 3, 10, 11 and 12: activation, the settings editor and the program's windows.</summary>
+''' <summary>Activation, the settings editor and the program's windows.</summary>
 <Collection("ui")>
 Public Class WindowTests
     Shared ReadOnly Config As String = AppDomain.CurrentDomain.SetupInformation.ConfigurationFile
